@@ -1,0 +1,5 @@
+Partial Public Class frmAriane
+    Inherits System.Windows.Forms.Form
+
+
+End Class

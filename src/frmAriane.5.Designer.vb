@@ -1,0 +1,54 @@
+Partial Class frmAriane
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents radGrille3 As System.Windows.Forms.RadioButton
+    Friend WithEvents radGrille2 As System.Windows.Forms.RadioButton
+    Friend WithEvents radGrille1 As System.Windows.Forms.RadioButton
+    Friend WithEvents trackGrille As System.Windows.Forms.HScrollBar
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents grpMode As System.Windows.Forms.GroupBox
+    Friend WithEvents rad3 As System.Windows.Forms.RadioButton
+    Friend WithEvents rad4 As System.Windows.Forms.RadioButton
+    Friend WithEvents rad2 As System.Windows.Forms.RadioButton
+    Friend WithEvents rad1 As System.Windows.Forms.RadioButton
+    Friend WithEvents L6BToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CodageBonnetTurcToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CodageColonneToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CodageRangToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CodageNiRangNiColonneToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Recouvrement72FacesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RecouvrementToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator19 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MöbiusToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MatthewWalkerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator20 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PareBattagePorteClésToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SimpleMöbiusToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DoubleMöbius5L29B5Lm43BmToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtNbDe As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents txtRatioLg As System.Windows.Forms.TextBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents pcbLogo As System.Windows.Forms.PictureBox
+    Friend WithEvents grpDonnees As System.Windows.Forms.GroupBox
+    Friend WithEvents chkElargissement As System.Windows.Forms.CheckBox
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents numAnseBas As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents numEmpilementBas As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numLargeur As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents numX As System.Windows.Forms.NumericUpDown
+    Friend WithEvents radType3 As System.Windows.Forms.RadioButton
+    Friend WithEvents radType2 As System.Windows.Forms.RadioButton
+    Friend WithEvents radType1 As System.Windows.Forms.RadioButton
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents numEmpilementHaut As System.Windows.Forms.NumericUpDown
+    Friend WithEvents chkDessin As System.Windows.Forms.CheckBox
+    Friend WithEvents ToolStripLabel3 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents lblFichierAri As System.Windows.Forms.ToolStripLabel
+End Class

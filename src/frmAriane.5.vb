@@ -1,0 +1,329 @@
+Imports System.IO
+Imports System.Math
+
+Partial Public Class frmAriane
+    Inherits System.Windows.Forms.Form
+
+    Private n As Integer
+    Private r As Integer
+
+#Region "Chargement de la page principale"
+    Private Sub FrmAriane_Load(sender As Object, e As EventArgs)
+        If (Configuration.LicenceNom.Trim <> "" And Configuration.LicencePrenom.Trim <> "" And Configuration.LicenceEmail.Trim <> "") Then
+            DemandeToolStripMenuItem.Text = MessageRessource.GetString("Message33")
+            DemandeToolStripMenuItem.Tag = 1
+            AddHandler Serial.FinDuThread, AddressOf FinDuThreadEventHandler
+            Label9.Tag = Label9.Text
+            DemarrageCtrlCode()
+        Else
+            ZTR(0).SansModif = 1
+        End If
+        Me.Text = Me.Text & " - V" & My.Application.Info.Version.ToString
+        Prec1 = numEmpilementHaut.Value
+        Prec2 = ZTC(0).AnseHaut
+        ' A stored value outside a control's Minimum or Maximum throws, and every assignment after
+        ' it in this block is skipped.
+        Try
+            numEmpilementBas.Value = Configuration.Empilement
+            numAnseBas.Value = Configuration.Anse
+            If Configuration.Anse = 1 Then
+                frmArianeOutils.chkMW.Enabled = True
+            End If
+            numLargeur.Value = Configuration.Ecartement
+            numX.Value = Configuration.Decalage
+            numPinHauteur.Value = Configuration.PinHauteur
+            numPinLargeur.Value = Configuration.PinLargeur
+        Catch ex As Exception
+
+        End Try
+        ZTR(0).Pins = Configuration.Pins
+        If ZTR(0).Poursuite Then
+            lblLicenceSplash.Text = "Version  Enregistrée"
+        Else
+            lblLicenceSplash.Text = "Version non Enregistrée"
+        End If
+        Label24.Text = "Version : " + My.Application.Info.Version.ToString
+        Label25.Text = My.Application.Info.ProductName
+        Timer.Enabled = True
+        DemarrageThreadAriane()
+        CréationItemMenu()
+
+        ZTR(0).TypNoeud = 1
+
+        ' If Verification returns 1, setup stops here and Demarre stays 0, so resizing does
+        ' nothing and no command-line file is opened.
+        If Verification() = 1 Then Exit Sub
+
+        ZTR(0).MatriceCodeColonne = 1
+        ZTR(0).NouveauNoeud = 1
+        LongTraitY = ZTR(0).LgCroise
+        SplitAriane.SplitterDistance = grpDonnees.Height + 5
+        CreationImage()
+        InitialisationCadre()
+        TracageCadre()
+        BoucleEdition()
+        If chkElargissement.Checked Then CalculElargissement()
+        ' Set only after the first image is built. The Resize handler returns at once until then.
+        ZTR(0).Demarre = 1
+        frmArianeOutils.Visible = False
+        ControleDeVersion(0)
+        SplitAriane.Visible = True
+        SplitAriane_DoubleClick(sender, e)
+        SplitSchaake.SplitterDistance = GroupBox3.Height + 5
+        SplitContainer2.SplitterDistance = Screen.PrimaryScreen.Bounds.Width - (grpGrille.Width + 47)
+        If My.Application.CommandLineArgs.Count > 0 Then
+            ReDim ZTI(0)
+            ZTI(0).FichierLong = My.Application.CommandLineArgs.Item(0)
+            Dim Info As New FileInfo(ZTI(0).FichierLong)
+            ' Drops the last four characters of the name, so "noeud.ari" gives "noeud".
+            ZTI(0).FichierCourt = Strings.Left(Info.Name, Info.Name.Length - 4)
+            lblFichierAri.Text = Info.Name
+            ChargementFichierARIV5(Info.Name)
+
+        End If
+    End Sub
+#End Region
+#Region "Gestion redimension de la forme"
+    Private Sub FrmAriane_Resize(sender As Object, e As EventArgs)
+        Try
+            If ZTR(0).Demarre = 0 Then Exit Sub
+            ToolStripButton1_Click(sender, e)
+            ' Mode 1 leaves the drawing as it is, and mode 2 lays out the manual pins again. Any
+            ' other mode rebuilds the image and redraws it in full.
+            Select Case ZTR(0).Mode
+                Case 1
+                Case 2
+                    PoseManuellePin(0, 0, 1, 205)
+                Case Else
+                    CreationImage()
+                    ZTR(0).ModifTrait = 0
+                    Retracage()
+            End Select
+        Catch ex As Exception
+            GestionErreur(ex, 0, 0, 0, 0)
+        End Try
+    End Sub
+#End Region
+#Region "Gestion de la Hbar"
+    Private Sub HBarPcb_ValueChanged(sender As Object, e As EventArgs) Handles hBarPcb.ValueChanged
+        ' The picture moves left by the scroll value, so a value of 120 shows the image from x =
+        ' 120.
+        pcbAriane.Left = -hBarPcb.Value
+    End Sub
+#End Region
+#Region "Sauvegarde de l'image en Jpg"
+    Private Sub JpgTool_Click(sender As Object, e As EventArgs) Handles JpgTool.Click
+        If ZTR(0).Reponse = 0 Then
+            MsgBox(MessageRessource.GetString("Message52"), MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        Dim Capture As Bitmap = Nothing
+        Try
+            ArianeSauve.InitialDirectory = Configuration.RepertoireTravail
+            ArianeSauve.FileName = ""
+            ArianeSauve.DefaultExt = "Jpg"
+            ArianeSauve.Filter = "Jpg|*.Jpg"
+            ArianeSauve.OverwritePrompt = True
+            If ArianeSauve.ShowDialog() = DialogResult.OK Then
+                Try
+                    ' Any existing file is removed first. A failure to remove it is ignored here.
+                    Kill(ArianeSauve.FileName)
+                Catch ex As Exception
+
+                End Try
+                Photo(Capture)
+                Capture.Save(ArianeSauve.FileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+            End If
+        Catch ex As Exception
+            GestionErreur(ex, 0, 0, 0, 0)
+        End Try
+    End Sub
+#End Region
+#Region "Gestion du lblfichier"
+    Private Sub LblFichier_Click(sender As Object, e As EventArgs)
+
+        If ZTR(0).InfoVisible Then frmArianeAffichage.Close()
+        frmArianeAffichage.Show()
+    End Sub
+#End Region
+#Region "Listview stock des Informations"
+    Private Sub LstResultat_ColumnClick(sender As Object, e As System.Windows.Forms.ColumnClickEventArgs)
+        ' Xor 1 toggles Affich between 0 and 1.
+        ZTR(0).Affich = ZTR(0).Affich Xor 1
+        ZTR(0).Croisement = 1
+        TraitementNum()
+    End Sub
+#End Region
+#Region "Choix du nombre de croisement"
+    Private Sub NumCroise_Click(sender As Object, e As EventArgs) Handles numCroiseColonne.Click, numCroiseRang.Click
+        'Permuttation de la valeur 
+        Select Case sender.tag
+            ' Only one of the two crossing counts may differ from 1, so picking columns puts rows
+            ' back to 1, and picking rows does the same for columns.
+            Case 0 'Colonnes existantes
+                numCroiseRang.Value = 1 'Lignes - degroupement
+                ZTR(0).MatriceCodeRang = 1
+                ' Stepping past either end wraps around, so the column count cycles through 1 to
+                ' 14: up from 14 gives 15 and lands on 1, down from 1 gives 0 and lands on 14.
+                If numCroiseColonne.Value = 15 Then numCroiseColonne.Value = 1 'Mise en place d'un systéme saturable
+                If numCroiseColonne.Value = 0 Then numCroiseColonne.Value = 14
+                ZTR(0).MatriceCodeColonne = numCroiseColonne.Value
+            Case 1 'Lignes existantes
+                numCroiseColonne.Value = 1
+                ZTR(0).MatriceCodeColonne = 1
+                If numCroiseRang.Value = 15 Then numCroiseRang.Value = 1
+                If numCroiseRang.Value = 0 Then numCroiseRang.Value = 14
+                ZTR(0).MatriceCodeRang = numCroiseRang.Value
+                ' Finds the smallest grid row holding a cell coded 1 to 88. Rows and columns are
+                ' scanned every Gap2 steps, and x starts at 1. Limite starts at the last row, so a
+                ' match only on that row leaves PremiereLigne unchanged.
+                Dim Limite As Integer = ZTC(0).DimensionY - 1
+                For y = 0 To ZTC(0).DimensionY - 1 Step Gap2
+                    For x = 1 To ZTC(0).DimensionX - 1 Step Gap2
+                        If ZTC(0).Cadre(x, y) > 0 And ZTC(0).Cadre(x, y) < 89 Then
+                            If y < Limite Then
+                                ZTR(0).PremiereLigne = y
+                                Limite = y
+                            End If
+                        End If
+                    Next
+                Next
+        End Select
+        ZTR(0).Croisement = 1
+        ZTR(0).PresenceMatrice = 0
+        ZTR(0).NouveauNoeud = 1
+        ' ModifTrait is 2 only for this redraw and goes back to 0 afterwards, so later redraws do
+        ' not see it.
+        ZTR(0).ModifTrait = 2
+        Retracage()
+        ZTR(0).ModifTrait = 0
+        pcbAriane.Select()
+    End Sub
+#End Region
+#Region "TypeEmpilement"
+    Private Sub NumEmpilementBas_Click(sender As Object, e As EventArgs) Handles numAnseBas.Click, numEmpilementBas.Click, numEmpilementHaut.Click
+        ' All three stacking and handle controls share this handler. Each change drops the file
+        ' choice and the ZTT data and unchecks the hole option.
+        ZTR(0).ChoixFichier = 0
+        ZTR(0).Fichier = 0
+        ZTR(0).Mode = 0
+        ReDim ZTT(0)
+        chkTrou.CheckState = CheckState.Unchecked
+        If numLargeur.Value < 0 Then numLargeur.Value = 1
+
+        rad1.Checked = True
+        lblFichierAri.Text = ""
+        ZTR(0).NouveauNoeud = 1
+        ' When Reponse is 0, the lower handle is held to 2 to 4, with a message whenever it is
+        ' clamped.
+        If ZTR(0).Reponse = 0 Then
+            If numAnseBas.Value < 2 Then
+                MsgBox(MessageRessource.GetString("Message55") & vbCrLf & vbCrLf & MessageRessource.GetString("Message56"), MsgBoxStyle.Information + MsgBoxStyle.OkOnly, MessageRessource.GetString("Message54"))
+                numAnseBas.Value = 2
+            End If
+            If numAnseBas.Value > 4 Then
+                MsgBox(MessageRessource.GetString("Message55") & vbCrLf & vbCrLf & MessageRessource.GetString("Message56"), MsgBoxStyle.Information + MsgBoxStyle.OkOnly, MessageRessource.GetString("Message54"))
+                numAnseBas.Value = 4
+            End If
+        End If
+        TraitementNum()
+        frmArianeOutils.ChangementDiamCyl()
+    End Sub
+#End Region
+#Region "Largeur entre-Ax"
+    Private Sub NumLargeur_Click(sender As Object, e As EventArgs) Handles numLargeur.Click
+        Dim n As Long
+        If ZTR(0).Info = 0 Then
+            Do
+                n += 1
+            Loop
+        End If
+        chkTrou.CheckState = CheckState.Unchecked
+        ChkTrou_CheckedChanged(sender, e)
+        ' Test is 1 while the body runs, so a nested call returns at once. It goes back to 0 only
+        ' on the last line.
+        If Test <> 0 Then Exit Sub
+        Test = 1
+        ZTR(0).GestionMolette = 0
+        If ZTR(0).Poursuite Then
+            ' With Poursuite set, the width is held to 1 to 12, with a message whenever it is
+            ' clamped.
+            If numLargeur.Value > 12 Then
+                numLargeur.Value = 12
+                MsgBox(MessageRessource.GetString("Message55") & vbCrLf & vbCrLf & MessageRessource.GetString("Message56"), MsgBoxStyle.Information + MsgBoxStyle.OkOnly, MessageRessource.GetString("Message54"))
+            End If
+            If numLargeur.Value < 1 Then
+                numLargeur.Value = 1
+                MsgBox(MessageRessource.GetString("Message55") & vbCrLf & vbCrLf & MessageRessource.GetString("Message56"), MsgBoxStyle.Information + MsgBoxStyle.OkOnly, MessageRessource.GetString("Message54"))
+            End If
+        End If
+        If numLargeur.Value = 0 And numAnseBas.Value = 1 Then numLargeur.Value = 1
+        ' ChoixFichier 1 marks a width change made while a file is loaded. NumX_Click marks the
+        ' offset change with 2.
+        ZTR(0).ChoixFichier = IIf(ZTR(0).Fichier <> 0, 1, 0)
+        ' X takes the parity of the width: 7 gives 1, 6 gives 0, and -3 gives 1 through Abs.
+        numX.Value = Abs(numLargeur.Value) Mod 2
+        If ZTR(0).Demarre Then ZTR(0).SauvEquateur = ZTC(0).Equateur
+        ' A width change cancels the Mobius setting and zeroes its two controls on the tools form.
+        If ZTR(0).Mobius Then
+            ZTR(0).Mobius = 0
+            ZTR(0).NouveauNoeud = 1
+            frmArianeOutils.numMobius.Value = 0
+            frmArianeOutils.numEcart.Value = 0
+        End If
+        TraitementNum()
+        frmArianeOutils.ChangementDiamCyl()
+        Test = 0
+    End Sub
+#End Region
+#Region "Valeur du X"
+    Private Sub NumX_Click(sender As Object, e As EventArgs) Handles numX.Click
+        ZTR(0).ChoixFichier = IIf(ZTR(0).Fichier <> 0, 2, 0)
+        TraitementNum()
+    End Sub
+#End Region
+#Region "Taille de la pin"
+    Private Sub NumPin_Click(sender As Object, e As EventArgs) Handles numPinHauteur.Click, numPinLargeur.Click
+        InitPinPose()
+    End Sub
+#End Region
+#Region "Ouverture du fichier"
+    Private Sub OuvrirToolStripButton_Click(sender As Object, e As EventArgs) Handles OuvrirToolStripButton.Click, btnPinOuvrir.Click, OuvrirToolMenu.Click
+        WarningSauvAri.Clear()
+        If ZTR(0).Mode = 2 Then
+            OuvertureFichierAriV3()
+            ReDim ZTR(0).PoseMemoDepart(1, 0)
+            ZTC(0).Strand = -1
+            ' Collects every cell coded 220, scanning column by column. Entry k holds X in slot 0
+            ' and Y in slot 1. Strand ends as the count minus one, or -1 if none are found. ReDim
+            ' Preserve may only grow the last dimension, which is why the index comes second.
+            For X = 1 To ZTC(0).DimensionX - 1
+                For Y = 0 To ZTC(0).DimensionY - 1
+                    If ZTC(0).Cadre(X, Y) = 220 Then
+                        ZTC(0).Strand += 1
+                        ReDim Preserve ZTR(0).PoseMemoDepart(1, ZTC(0).Strand)
+                        ZTR(0).PoseMemoDepart(0, ZTC(0).Strand) = X
+                        ZTR(0).PoseMemoDepart(1, ZTC(0).Strand) = Y
+                    End If
+                Next
+            Next
+            Exit Sub
+
+        End If
+        rad1.Checked = True
+        frmArianeCouleur.Visible = False
+        ZTR(0).Mode = 0
+        ' When the open returns False, the knot type radio buttons follow TypNoeud. When it
+        ' returns True, Panel4 is hidden for types 0 and 3 and the display form is shown.
+        If Not OuvertureFichierAriV3() Then
+            If ZTR(0).TypNoeud = 1 Then radType1.Checked = True
+            If ZTR(0).TypNoeud = 2 Then
+                radType2.Checked = True
+            End If
+        Else
+            If ZTR(0).TypNoeud = 3 Or ZTR(0).TypNoeud = 0 Then Panel4.Visible = False
+            frmArianeAffichage.Show()
+        End If
+    End Sub
+#End Region
+End Class
