@@ -1,5 +1,78 @@
+Imports System.IO
+Imports System.Threading
+
 Partial Public Class frmAriane
     Inherits System.Windows.Forms.Form
 
+#Region "Démarrage, licence et arrêt"
+    Private Sub DemarrageCtrlCode()
+    End Sub
+
+    Private Sub DemarrageThreadAriane()
+    End Sub
+
+    Private Sub FinDuThreadEventHandler(ByVal Info As String, ByVal Indic As Integer)
+    End Sub
+
+    ''' <summary>1 arrête le démarrage.</summary>
+    Private Function Verification() As Integer
+        Return 0
+    End Function
+
+    Private Sub ControleDeVersion(ByVal Indic As Integer)
+    End Sub
+
+    Private Sub ArretAriane()
+    End Sub
+
+    ''' <summary>Signale l'erreur à l'utilisateur sans arrêter le programme.</summary>
+    Private Sub GestionErreur(ByVal ex As Exception, ByVal Numero As Integer, ByVal X As Integer, ByVal Y As Integer, ByVal Indic As Integer)
+    End Sub
+#End Region
+
+#Region "Affichage : zoom et grille"
+    Private Sub Zoom(ByVal Valeur As Integer)
+    End Sub
+
+    Private Sub GestionGrille(ByVal Angle As Integer)
+    End Sub
+#End Region
+
+#Region "Élargissement"
+    Private Sub CalculElargissement()
+    End Sub
+#End Region
+
+#Region "Tableau à pins"
+    Private Sub InitPinPose()
+    End Sub
+
+    Private Sub PoseManuellePin(ByVal X As Integer, ByVal Y As Integer, ByVal Flag As Integer, ByVal Code As Integer)
+    End Sub
+#End Region
+
+#Region "Fichiers"
+    Private Function SaisieFichier() As DialogResult
+        Return DialogResult.Cancel
+    End Function
+
+    Private Function OuvertureFichierAriV3() As Boolean
+        Return False
+    End Function
+
+    Private Function ChargementFichierARIV3(ByVal Nom As String) As Boolean
+        Return False
+    End Function
+
+    Private Sub SauvegardeARIV3()
+    End Sub
+
+    Private Function ChargementFichierARIV5(ByVal Nom As String) As Boolean
+        Return False
+    End Function
+
+    Private Sub CréationItemMenu()
+    End Sub
+#End Region
 
 End Class

@@ -14,4 +14,29 @@ Partial Public Class frmAriane
 
 #End Region
 
+#Region "Calcul du noeud"
+    Private Sub TraitementNum()
+    End Sub
+
+    Private Sub InitialisationCadre()
+    End Sub
+
+    Private Sub BoucleEdition()
+    End Sub
+#End Region
+
+#Region "Dessin"
+    Private Sub CreationImage()
+    End Sub
+
+    Private Sub TracageCadre()
+    End Sub
+
+    Private Sub Retracage()
+    End Sub
+
+    Private Sub Photo(ByRef Capture As Bitmap)
+    End Sub
+#End Region
+
 End Class ' frmAriane

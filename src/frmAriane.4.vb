@@ -303,12 +303,19 @@ Partial Public Class frmAriane
 
     End Sub
 
+    Private Sub BtnToutBleu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnToutBleu.Click
+    End Sub
+
 
     Private Sub CalculateurToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
     Handles CalculateurToolStripMenuItem.Click, OutilsToolStrip.Click
 
         frmArianeOutils.Visible = Not (frmArianeOutils.Visible)
 
+    End Sub
+
+    Private Sub ChargementMatriceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+    Handles ChargementMatriceToolStripMenuItem.Click
     End Sub
 
     Private Sub ChkDessin_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) _
@@ -377,7 +384,8 @@ Partial Public Class frmAriane
     CodageBonnetTurcToolStripMenuItem.Click, CodageColonneToolStripMenuItem1.Click, _
     CodageRangToolStripMenuItem1.Click, CodageNiRangNiColonneToolStripMenuItem.Click, _
     RecouvrementToolStripMenuItem.Click, MatthewWalkerToolStripMenuItem.Click, _
-    PareBattagePorteClésToolStripMenuItem.Click, DoubleMöbius5L29B5Lm43BmToolStripMenuItem.Click, AztecFanToolStripMenuItem.Click, Recouvrement72FacesToolStripMenuItem.Click, SimpleMöbiusToolStripMenuItem.Click
+    PareBattagePorteClésToolStripMenuItem.Click, DoubleMöbius5L29B5Lm43BmToolStripMenuItem.Click, AztecFanToolStripMenuItem.Click, Recouvrement72FacesToolStripMenuItem.Click, SimpleMöbiusToolStripMenuItem.Click, _
+    PommeauDeLevierDeVitesseToolStripMenuItem.Click
 
         Dim ListeFichiers() As String = {"\Aztec Fan 15L8B.Ari5", "\Boton Oriental 11L7B.Ari5", "\Boton Oriental 19L11B.Ari5", "\Boton Oriental 11L9B.Ari5", "\Gaucho 13L8B 2 passes.Ari5", _
         "\Gaucho 13L8B 3 passes.Ari5", "\Ginfer 9L11B.Ari5", "\HeadHunter 11L8B 2 passes.Ari5", "\Gaucho 13L8B 2 passes.Ari5", "\Samuel 8L13B.Ari5", _
@@ -414,6 +422,10 @@ Partial Public Class frmAriane
 
     End Sub
 
+    Private Sub CollerColonneToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+    Handles CollerColonneToolStripMenuItem.Click
+    End Sub
+
     Private Sub CopierRangToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
     Handles CopierColonneToolStripMenuItem.Click, CopierRangToolStripMenuItem.Click, CopierDPPaireToolStripMenuItem.Click, _
     CopierDPImpaireToolStripMenuItem.Click, CopierZoneToolStripMenuItem.Click
@@ -432,6 +444,10 @@ Partial Public Class frmAriane
         ' Menu entry 6 is enabled by position, so reordering ctxCroisement breaks this.
         ctxCroisement.Items(6).Enabled = True 'Copie
 
+    End Sub
+
+    Private Sub CouleurDuFondToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+    Handles CouleurDuFondToolStripMenuItem.Click
     End Sub
 
     Private Sub ConfigurationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
@@ -544,7 +560,7 @@ Partial Public Class frmAriane
 
     End Sub
 
-    Private Sub FrmAriane_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub FrmAriane_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         ArretAriane()
     End Sub
 

@@ -8,7 +8,7 @@ Partial Public Class frmAriane
     Private r As Integer
 
 #Region "Chargement de la page principale"
-    Private Sub FrmAriane_Load(sender As Object, e As EventArgs)
+    Private Sub FrmAriane_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If (Configuration.LicenceNom.Trim <> "" And Configuration.LicencePrenom.Trim <> "" And Configuration.LicenceEmail.Trim <> "") Then
             DemandeToolStripMenuItem.Text = MessageRessource.GetString("Message33")
             DemandeToolStripMenuItem.Tag = 1
@@ -84,7 +84,7 @@ Partial Public Class frmAriane
     End Sub
 #End Region
 #Region "Gestion redimension de la forme"
-    Private Sub FrmAriane_Resize(sender As Object, e As EventArgs)
+    Private Sub FrmAriane_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
         Try
             If ZTR(0).Demarre = 0 Then Exit Sub
             ToolStripButton1_Click(sender, e)
@@ -140,18 +140,26 @@ Partial Public Class frmAriane
     End Sub
 #End Region
 #Region "Gestion du lblfichier"
-    Private Sub LblFichier_Click(sender As Object, e As EventArgs)
+    Private Sub LblFichier_Click(sender As Object, e As EventArgs) Handles lblFichierAri.Click
 
         If ZTR(0).InfoVisible Then frmArianeAffichage.Close()
         frmArianeAffichage.Show()
     End Sub
 #End Region
 #Region "Listview stock des Informations"
-    Private Sub LstResultat_ColumnClick(sender As Object, e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub LstResultat_ColumnClick(sender As Object, e As System.Windows.Forms.ColumnClickEventArgs) Handles lstResultat.ColumnClick
         ' Xor 1 toggles Affich between 0 and 1.
         ZTR(0).Affich = ZTR(0).Affich Xor 1
         ZTR(0).Croisement = 1
         TraitementNum()
+    End Sub
+#End Region
+#Region "Aide"
+    Private Sub ManuelUtilisateurToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ManuelUtilisateurToolStripMenuItem.Click, ManuelUtilisateurV1ToolStripMenuItem.Click, ManuelUtilisateurV2ToolStripMenuItem.Click, ManuelUtilisateurLicenceToolStripMenuItem.Click, TutorielArianeToolStripMenuItem.Click, InformationToolStripMenuItem.Click
+    End Sub
+#End Region
+#Region "Zoom"
+    Private Sub Normal_Click(sender As Object, e As EventArgs) Handles Normal.Click, ToolStripMenuItem2.Click, Item1.Click, Item2.Click, Item3.Click, Item4.Click, Item5.Click, Item6.Click, Item7.Click, Item8.Click, Item9.Click, Item10.Click, Item11.Click, ToolStripZoom.ButtonClick
     End Sub
 #End Region
 #Region "Choix du nombre de croisement"
@@ -324,6 +332,91 @@ Partial Public Class frmAriane
             If ZTR(0).TypNoeud = 3 Or ZTR(0).TypNoeud = 0 Then Panel4.Visible = False
             frmArianeAffichage.Show()
         End If
+    End Sub
+#End Region
+#Region "Souris sur le dessin"
+    Private Sub PcbAriane_MouseDown(sender As Object, e As MouseEventArgs) Handles pcbAriane.MouseDown
+    End Sub
+#End Region
+#Region "Quitter"
+    Private Sub QuitterToolMenu_Click(sender As Object, e As EventArgs) Handles QuitterToolMenu.Click
+    End Sub
+#End Region
+#Region "Mode de tracé et type de noeud"
+    Private Sub Rad_Click(sender As Object, e As EventArgs) Handles rad1.Click, rad2.Click, rad3.Click, rad4.Click
+    End Sub
+
+    Private Sub RadType1_Click(sender As Object, e As EventArgs) Handles radType1.Click, radType2.Click, radType3.Click
+    End Sub
+#End Region
+#Region "Documents Schaake"
+    Private Sub SchaakeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SchaakeToolStripMenuItem.Click, SchaakeGrillesEtSolutionsToolStripMenuItem.Click
+    End Sub
+#End Region
+#Region "Séparateurs"
+    Private Sub SplitAriane_DoubleClick(sender As Object, e As EventArgs) Handles SplitAriane.DoubleClick, SplitContainer2.DoubleClick, SplitSchaake.DoubleClick
+    End Sub
+#End Region
+#Region "Timers"
+    Private Sub Timer_Tick(sender As Object, e As EventArgs) Handles Timer.Tick
+    End Sub
+
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
+    End Sub
+
+    Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
+    End Sub
+
+    Private Sub Timer3_Tick(sender As Object, e As EventArgs) Handles Timer3.Tick
+    End Sub
+
+    Private Sub Timer4_Tick(sender As Object, e As EventArgs) Handles Timer4.Tick
+    End Sub
+#End Region
+#Region "Barre d'outils"
+    Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
+    End Sub
+
+    Private Sub ToolStripCouleur_Click(sender As Object, e As EventArgs) Handles ToolStripCouleur.Click
+    End Sub
+
+    Private Sub ToolStripCroise_Click(sender As Object, e As EventArgs) Handles ToolStripCroise.Click
+    End Sub
+
+    Private Sub ToolStripInverse_Click(sender As Object, e As EventArgs) Handles ToolStripInverse.Click
+    End Sub
+
+    Private Sub ToolStripPdf_Click(sender As Object, e As EventArgs) Handles ToolStripPdf.Click
+    End Sub
+
+    Private Sub ToolStripPins_Click(sender As Object, e As EventArgs) Handles ToolStripPins.Click
+    End Sub
+
+    Private Sub ToolStripPostIt_Click(sender As Object, e As EventArgs) Handles ToolStripPostIt.Click
+    End Sub
+
+    Private Sub ToolStripQuadrillage_Click(sender As Object, e As EventArgs) Handles ToolStripQuadrillage.Click
+    End Sub
+
+    Private Sub ToolStripRotation_Click(sender As Object, e As EventArgs) Handles ToolStripRotation.Click
+    End Sub
+
+    Private Sub TooltxtDPEnCours_Validated(sender As Object, e As EventArgs) Handles TooltxtDPEnCours.Validated
+    End Sub
+#End Region
+#Region "Croisement, épaisseur et angle de la grille"
+    Private Sub TrackCroise_Scroll(sender As Object, e As ScrollEventArgs) Handles trackCroise.Scroll, trackEpaisseur.Scroll
+    End Sub
+
+    Private Sub TrackGrille_Scroll(sender As Object, e As ScrollEventArgs) Handles trackGrille.Scroll
+    End Sub
+#End Region
+#Region "Gestion de la Vbar"
+    Private Sub VBarPcb_ValueChanged(sender As Object, e As EventArgs) Handles vBarPcb.ValueChanged
+    End Sub
+#End Region
+#Region "Onglet Info"
+    Private Sub WebToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles WebToolStripMenuItem.Click
     End Sub
 #End Region
 End Class

@@ -202,4 +202,14 @@ Partial Public Class frmAriane
     ''' whenever the bitmap is replaced, and must never outlive the bitmap it draws on.
     ''' </summary>
     Private NouveauDessin As Graphics
+
+    Public Sub New()
+        InitializeComponent()
+        MessageRessource = New ResourceManager("Ariane.MessageAriane", GetType(frmAriane).Assembly)
+        Serial = New ArianeDivers
+        TraitViolet = New Pen(Color.DarkViolet, 2)
+        TraitQuadrillage = New Pen(Color.LightGray, 1)
+        TraitCadre = New Pen(Color.DimGray, 1)
+        TraitErreur = New Pen(Color.Red, 3)
+    End Sub
 End Class

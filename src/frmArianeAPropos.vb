@@ -1,0 +1,3 @@
+Public Class frmArianeAPropos
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmArianeAffichage
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmArianeConfiguration
+
+End Class

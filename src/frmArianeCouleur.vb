@@ -1,0 +1,3 @@
+Public Class frmArianeCouleur
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmArianeSaisieInfoARI
+
+End Class
