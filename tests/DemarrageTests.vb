@@ -1,0 +1,13 @@
+Public Class DemarrageTests
+
+    <Fact>
+    Public Sub LaFenetrePrincipaleSOuvreAvecSaVersion()
+        Executer(Sub()
+                     Dim F = Ariane()
+                     Assert.True(F.Visible)
+                     Assert.Same(F, Global.Ariane.My.MyProject.Forms.frmAriane)
+                     Assert.EndsWith(" - V" & GetType(Global.Ariane.frmAriane).Assembly.GetName().Version.ToString(), F.Text)
+                 End Sub)
+    End Sub
+
+End Class
