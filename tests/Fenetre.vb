@@ -61,6 +61,32 @@ Friend Module Fenetre
         Loop While Date.Now < Fin
     End Sub
 
+    ''' <summary>
+    ''' Runs Travail and answers every message box it opens (OK, or the button Reponse).
+    ''' Returns the texts shown, one line each.
+    ''' </summary>
+    Friend Function Messages(Travail As Action, Optional Reponse As DialogResult = DialogResult.OK) As String
+        Dim Textes As New System.Text.StringBuilder
+        Dim Minuteur As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler Minuteur.Tick, Sub()
+                                      For Each F As Form In Application.OpenForms
+                                          If F.GetType().Name = "MessageBoxForm" AndAlso F.Visible Then
+                                              Textes.AppendLine(CStr(F.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(F)))
+                                              F.DialogResult = Reponse
+                                              Exit For
+                                          End If
+                                      Next
+                                  End Sub
+        Minuteur.Start()
+        Try
+            Travail()
+            Attendre(100)
+        Finally
+            Minuteur.Stop()
+        End Try
+        Return Textes.ToString()
+    End Function
+
     ''' <summary>Calls a private member of the form.</summary>
     Friend Function Appel(Objet As Object, Nom As String, ParamArray Arguments() As Object) As Object
         Return Objet.GetType().GetMethod(Nom, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Objet, Arguments)
