@@ -62,6 +62,15 @@ Public Module ArianeDonnees
         Public X() As Integer
         Public Y() As Integer
         Public Zoom As Integer
+        ''' <summary>Demi-passe jusqu'où le pas à pas dessine.</summary>
+        Public DPEnCours As Integer
+        ' Bascules de l'affichage (barre d'outils) et couleur du fond
+        Public Finition As Integer
+        Public Inversion As Integer
+        Public Rotation As Integer
+        Public PostIt As Integer
+        Public SansCouleur As Integer
+        Public Fond As Color
     End Structure
 
     ''' <summary>Le noeud : cadre, routes et brins.</summary>
@@ -82,6 +91,31 @@ Public Module ArianeDonnees
         Public Strand As Integer
         Public X As Integer
         Public Y As Integer
+        ' Figures du noeud calculé
+        Public Passes As Integer
+        Public Miroir As Integer
+        Public Ganses As Integer
+        Public Anse As Integer
+        Public EmpilementHaut As Integer
+        Public Decalage As Integer
+        ''' <summary>Hauteur et circonférence du noeud, en pas de la grille.</summary>
+        Public Hauteur As Integer
+        Public Circonference As Integer
+        ''' <summary>Brin de chaque point de RouteX/RouteY (en cellules du cadre, X non ramené sur la
+        ''' circonférence) : une demi-passe va d'un point au suivant du même brin.</summary>
+        Public RouteBrin() As Integer
+        Public NbBrin As Integer
+        Public NbDP As Integer
+        ''' <summary>Point de départ de chaque demi-passe (comptées de 0) dans RouteX/RouteY.</summary>
+        Public DPRoute() As Integer
+        ''' <summary>Croisements, en cellules (X ramené sur la circonférence) : DP1 la demi-passe qui monte
+        ''' vers la droite, DP2 l'autre ; CroiEtat 1 quand DP1 passe dessus, 2 quand DP2 passe dessus.</summary>
+        Public NbCroise As Integer
+        Public CroiX() As Double
+        Public CroiY() As Double
+        Public CroiDP1() As Integer
+        Public CroiDP2() As Integer
+        Public CroiEtat() As Integer
     End Structure
 
     ''' <summary>Le fichier en cours.</summary>

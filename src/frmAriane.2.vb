@@ -32,9 +32,15 @@ Partial Public Class frmAriane
 
 #Region "Affichage : zoom et grille"
     Private Sub Zoom(ByVal Valeur As Integer)
+        ' Valeur : le Tag des choix du zoom, 1 le normal.
+        ZTR(0).Zoom = Valeur
+        CreationImage()
+        Retracage()
     End Sub
 
     Private Sub GestionGrille(ByVal Angle As Integer)
+        ' Comme le choix de la grille dont le Tag est cet angle.
+        CtxMenuGrille_Click(New ToolStripMenuItem With {.Tag = Angle}, EventArgs.Empty)
     End Sub
 #End Region
 

@@ -68,10 +68,8 @@ Partial Public Class frmAriane
         numLargeur.Value = Liste2(CInt(sender.tag), 1)
         numAnseBas.Value = Liste2(CInt(sender.tag), 2)
 
-        ' This same sender is passed on to Rad_Click and BtnRaZ_Click with its tag now 0.
-        sender.tag = 0
-
-        Rad_Click(sender, e)
+        ' Rad_Click gets rad1 (no tag: mode 0); the menu item keeps its tag for the next click.
+        Rad_Click(rad1, e)
         rad1.Checked = True
 
         BtnRaZ_Click(sender, e)
@@ -304,6 +302,17 @@ Partial Public Class frmAriane
     End Sub
 
     Private Sub BtnToutBleu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnToutBleu.Click
+
+        ' Tous les croisements : la demi-passe qui monte passe dessus (bleu), comme une matrice posée à la main.
+        If ZTC(0).CroiEtat Is Nothing Then Exit Sub
+        For i As Integer = 0 To ZTC(0).NbCroise - 1
+            ZTC(0).CroiEtat(i) = 1
+        Next
+        ZTR(0).PresenceMatrice = 1
+        Retracage()
+        AffichageEtats()
+        BoucleEdition()
+
     End Sub
 
 
@@ -448,6 +457,13 @@ Partial Public Class frmAriane
 
     Private Sub CouleurDuFondToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
     Handles CouleurDuFondToolStripMenuItem.Click
+
+        ColorDialog.Color = If(ZTR(0).Fond.A = 0, Color.White, ZTR(0).Fond)
+        If ColorDialog.ShowDialog() = DialogResult.OK Then
+            ZTR(0).Fond = ColorDialog.Color
+            Retracage()
+        End If
+
     End Sub
 
     Private Sub ConfigurationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _

@@ -160,6 +160,7 @@ Partial Public Class frmAriane
 #End Region
 #Region "Zoom"
     Private Sub Normal_Click(sender As Object, e As EventArgs) Handles Normal.Click, ToolStripMenuItem2.Click, Item1.Click, Item2.Click, Item3.Click, Item4.Click, Item5.Click, Item6.Click, Item7.Click, Item8.Click, Item9.Click, Item10.Click, Item11.Click, ToolStripZoom.ButtonClick
+        Zoom(CInt(sender.Tag))
     End Sub
 #End Region
 #Region "Choix du nombre de croisement"
@@ -344,9 +345,38 @@ Partial Public Class frmAriane
 #End Region
 #Region "Mode de tracé et type de noeud"
     Private Sub Rad_Click(sender As Object, e As EventArgs) Handles rad1.Click, rad2.Click, rad3.Click, rad4.Click
+        ' rad1 n'a pas de Tag : mode 0.
+        ZTR(0).Mode = CInt(Val(sender.Tag & ""))
+        ' Le tableau à pins prend la place des données ; le mode croisements a sa fenêtre.
+        GroupBox4.Visible = (ZTR(0).Mode = 2)
+        grpDonnees.Visible = (ZTR(0).Mode <> 2)
+        frmArianeCouleur.Visible = (ZTR(0).Mode = 3)
+        TooltxtDPEnCours.ReadOnly = (ZTR(0).Mode <> 1)
+        If ZTR(0).Mode = 2 Then
+            Outils.Enabled = False
+            BtnRazPosePins_Click(sender, e)
+            Exit Sub
+        End If
+        Outils.Enabled = True
+        If ZTR(0).Mode = 1 Then ZTR(0).DPEnCours = 1
+        Retracage()
     End Sub
 
     Private Sub RadType1_Click(sender As Object, e As EventArgs) Handles radType1.Click, radType2.Click, radType3.Click
+        ZTR(0).TypNoeud = CInt(Val(sender.Tag & ""))
+        ' Type 1 : bonnet turc ; type 2 : empilement du haut choisi ; type 3 : noeud libre, posé sur le tableau à pins.
+        Panel4.Visible = (ZTR(0).TypNoeud <> 3)
+        Panel2.Visible = (ZTR(0).TypNoeud = 2)
+        If ZTR(0).TypNoeud = 3 Then
+            If ZTR(0).Mode <> 2 Then rad3.Checked = True : Rad_Click(rad3, e)
+            Exit Sub
+        End If
+        If ZTR(0).TypNoeud = 1 Then numEmpilementHaut.Value = numEmpilementBas.Value
+        If ZTR(0).Mode = 2 Then
+            rad1.Checked = True : Rad_Click(rad1, e)
+        Else
+            TraitementNum()
+        End If
     End Sub
 #End Region
 #Region "Documents Schaake"
@@ -355,6 +385,12 @@ Partial Public Class frmAriane
 #End Region
 #Region "Séparateurs"
     Private Sub SplitAriane_DoubleClick(sender As Object, e As EventArgs) Handles SplitAriane.DoubleClick, SplitContainer2.DoubleClick, SplitSchaake.DoubleClick
+        ' Les séparateurs reviennent à la taille des groupes, et le dessin à la vue ajustée.
+        If Not SplitAriane.Panel1Collapsed Then SplitAriane.SplitterDistance = grpDonnees.Height + 5
+        If Not SplitSchaake.Panel1Collapsed Then SplitSchaake.SplitterDistance = GroupBox3.Height + 5
+        SplitContainer2.SplitterDistance = Math.Max(SplitContainer2.Panel1MinSize, SplitContainer2.Width - (grpGrille.Width + 47))
+        CreationImage()
+        Retracage()
     End Sub
 #End Region
 #Region "Timers"
@@ -375,30 +411,67 @@ Partial Public Class frmAriane
 #End Region
 #Region "Barre d'outils"
     Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
+        ' Vue ajustée : les barres de défilement suivent la taille du dessin et de la place visible.
+        Dim Visible As Size = SplitSchaake.Panel2.ClientSize
+        hBarPcb.Value = 0 : vBarPcb.Value = 0
+        hBarPcb.Enabled = pcbAriane.Width > Visible.Width
+        vBarPcb.Enabled = pcbAriane.Height > Visible.Height
+        hBarPcb.LargeChange = Math.Max(1, Visible.Width) : hBarPcb.Maximum = Math.Max(0, pcbAriane.Width - 1)
+        vBarPcb.LargeChange = Math.Max(1, Visible.Height) : vBarPcb.Maximum = Math.Max(0, pcbAriane.Height - 1)
+        pcbAriane.Location = New Point(0, 0)
     End Sub
 
     Private Sub ToolStripCouleur_Click(sender As Object, e As EventArgs) Handles ToolStripCouleur.Click
+        ZTR(0).SansCouleur = ZTR(0).SansCouleur Xor 1
+        ToolStripCouleur.Checked = (ZTR(0).SansCouleur = 0)
+        Retracage()
     End Sub
 
     Private Sub ToolStripCroise_Click(sender As Object, e As EventArgs) Handles ToolStripCroise.Click
+        ' Noeud fini : les brins bordés comme une corde.
+        ZTR(0).Finition = ZTR(0).Finition Xor 1
+        ToolStripCroise.Checked = (ZTR(0).Finition <> 0)
+        Retracage()
     End Sub
 
     Private Sub ToolStripInverse_Click(sender As Object, e As EventArgs) Handles ToolStripInverse.Click
+        ' Tous les dessus deviennent dessous.
+        ZTR(0).Inversion = ZTR(0).Inversion Xor 1
+        ToolStripInverse.Checked = (ZTR(0).Inversion <> 0)
+        Retracage()
+        AffichageEtats()
+        BoucleEdition()
     End Sub
 
     Private Sub ToolStripPdf_Click(sender As Object, e As EventArgs) Handles ToolStripPdf.Click
     End Sub
 
     Private Sub ToolStripPins_Click(sender As Object, e As EventArgs) Handles ToolStripPins.Click
+        ZTR(0).Pins = ZTR(0).Pins Xor 1
+        Configuration.Pins = ZTR(0).Pins
+        ToolStripPins.Checked = (ZTR(0).Pins <> 0)
+        Retracage()
     End Sub
 
     Private Sub ToolStripPostIt_Click(sender As Object, e As EventArgs) Handles ToolStripPostIt.Click
+        ' La note : nom du fichier et figures du noeud dans un coin du dessin.
+        ZTR(0).PostIt = ZTR(0).PostIt Xor 1
+        ToolStripPostIt.Checked = (ZTR(0).PostIt <> 0)
+        Retracage()
     End Sub
 
     Private Sub ToolStripQuadrillage_Click(sender As Object, e As EventArgs) Handles ToolStripQuadrillage.Click
+        ZTR(0).Quadrillage = ZTR(0).Quadrillage Xor 1
+        ToolStripQuadrillage.Checked = (ZTR(0).Quadrillage <> 0)
+        Retracage()
     End Sub
 
     Private Sub ToolStripRotation_Click(sender As Object, e As EventArgs) Handles ToolStripRotation.Click
+        ' Le noeud dessiné debout, tourné d'un quart de tour.
+        ZTR(0).Rotation = ZTR(0).Rotation Xor 1
+        ToolStripRotation.Checked = (ZTR(0).Rotation <> 0)
+        CreationImage()
+        Retracage()
     End Sub
 
     Private Sub TooltxtDPEnCours_Validated(sender As Object, e As EventArgs) Handles TooltxtDPEnCours.Validated
@@ -406,13 +479,18 @@ Partial Public Class frmAriane
 #End Region
 #Region "Croisement, épaisseur et angle de la grille"
     Private Sub TrackCroise_Scroll(sender As Object, e As ScrollEventArgs) Handles trackCroise.Scroll, trackEpaisseur.Scroll
+        ' La taille des croisements change celle du dessin ; l'épaisseur seulement le trait.
+        If sender Is trackCroise Then CreationImage()
+        Retracage()
     End Sub
 
     Private Sub TrackGrille_Scroll(sender As Object, e As ScrollEventArgs) Handles trackGrille.Scroll
+        GestionGrille(e.NewValue)
     End Sub
 #End Region
 #Region "Gestion de la Vbar"
     Private Sub VBarPcb_ValueChanged(sender As Object, e As EventArgs) Handles vBarPcb.ValueChanged
+        pcbAriane.Top = -vBarPcb.Value
     End Sub
 #End Region
 #Region "Onglet Info"

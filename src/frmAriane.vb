@@ -211,5 +211,16 @@ Partial Public Class frmAriane
         TraitQuadrillage = New Pen(Color.LightGray, 1)
         TraitCadre = New Pen(Color.DimGray, 1)
         TraitErreur = New Pen(Color.Red, 3)
+        ' Mono ne lève pas le Click d'un NumericUpDown quand on clique sur ses flèches, comme le fait
+        ' Windows : le clic des flèches est rendu au compteur.
+        For Each Compteur As NumericUpDown In {numEmpilementBas, numLargeur, numAnseBas, numX, numEmpilementHaut, numCroiseColonne, numCroiseRang, numPinHauteur, numPinLargeur}
+            Dim Proprietaire As NumericUpDown = Compteur
+            For Each Partie As Control In Compteur.Controls
+                If Partie.GetType().Name = "UpDownSpinner" Then
+                    AddHandler Partie.MouseUp, Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Proprietaire, {EventArgs.Empty})
+                End If
+            Next
+        Next
+        GestionGrille(Configuration.Grille)
     End Sub
 End Class

@@ -12,7 +12,9 @@ Friend Module Fenetre
 
     Private ReadOnly Travaux As New BlockingCollection(Of Action)
     Private Fil As Thread
-    Private Principale As Ariane.frmAriane
+    Private Principale As Global.Ariane.frmAriane
+    ''' <summary>What the window showed right after its start (later tests change it).</summary>
+    Friend Depart As New Dictionary(Of String, Object)
 
     Friend Sub Executer(Travail As Action)
         If Fil Is Nothing Then
@@ -25,6 +27,12 @@ Friend Module Fenetre
             Fil.SetApartmentState(ApartmentState.STA)
             Fil.IsBackground = True
             Fil.Start()
+            ' The windows are disposed before the runner ends: left to the finalizers, Mono's tool strips throw.
+            AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() Executer(Sub()
+                                                                              For Each Ouverte In Application.OpenForms.Cast(Of Form).ToList()
+                                                                                  Ouverte.Dispose()
+                                                                              Next
+                                                                          End Sub)
         End If
         Dim Erreur As Exception = Nothing
         Dim Fini As New ManualResetEventSlim
@@ -42,13 +50,18 @@ Friend Module Fenetre
     End Sub
 
     ''' <summary>The main window, started once as the program starts it.</summary>
-    Friend Function Ariane() As Ariane.frmAriane
+    Friend Function FenetreAriane() As Global.Ariane.frmAriane
         If Principale Is Nothing Then
             Dim App As New Ariane.My.MyApplication
             GetType(Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase).GetMethod("OnCreateMainForm", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(App, Nothing)
             Principale = Global.Ariane.My.MyProject.Forms.frmAriane
             Principale.Show()
             Attendre(200)
+            Depart("Titre") = Principale.Text
+            Depart("Croisements") = Principale.txtCroise.Text
+            Depart("DP") = Principale.txtNbDP.Text
+            Depart("Lignes") = Principale.lstResultat.Items.Count
+            Depart("Image") = New Bitmap(Principale.pcbAriane.Image)
         End If
         Return Principale
     End Function
