@@ -44,6 +44,16 @@ Partial Public Class frmAriane
     End Sub
 #End Region
 
+#Region "Pas à pas et croisements"
+    ''' <summary>Mode 1 : un clic dessine la demi-passe suivante.</summary>
+    Private Sub SourisPasAPas(ByVal e As MouseEventArgs)
+    End Sub
+
+    ''' <summary>Mode 3 : un clic inverse le croisement, le clic droit ouvre ctxCroisement.</summary>
+    Private Sub SourisCroisements(ByVal e As MouseEventArgs)
+    End Sub
+#End Region
+
 #Region "Élargissement"
     Private Sub CalculElargissement()
     End Sub
@@ -54,6 +64,10 @@ Partial Public Class frmAriane
     End Sub
 
     Private Sub PoseManuellePin(ByVal X As Integer, ByVal Y As Integer, ByVal Flag As Integer, ByVal Code As Integer)
+    End Sub
+
+    ''' <summary>Mode 2 : pose des pins et tracé du brin de pin en pin.</summary>
+    Private Sub SourisPins(ByVal e As MouseEventArgs)
     End Sub
 #End Region
 

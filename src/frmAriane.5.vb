@@ -337,6 +337,11 @@ Partial Public Class frmAriane
 #End Region
 #Region "Souris sur le dessin"
     Private Sub PcbAriane_MouseDown(sender As Object, e As MouseEventArgs) Handles pcbAriane.MouseDown
+        Select Case ZTR(0).Mode
+            Case 1 : SourisPasAPas(e)
+            Case 2 : SourisPins(e)
+            Case 3 : SourisCroisements(e)
+        End Select
     End Sub
 #End Region
 #Region "Quitter"

@@ -100,6 +100,31 @@ Friend Module Fenetre
         Return Textes.ToString()
     End Function
 
+    ''' <summary>
+    ''' Runs Travail and answers the file dialog Boite with Fichier (Nothing: cancels it). Message boxes
+    ''' it opens (e.g. the overwrite question) are answered Yes/OK. Returns their texts.
+    ''' </summary>
+    Friend Function Dialogue(Boite As FileDialog, Fichier As String, Travail As Action) As String
+        Dim Minuteur As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler Minuteur.Tick, Sub()
+                                      Dim Forme = CType(GetType(CommonDialog).GetField("form", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Boite), Form)
+                                      If Forme Is Nothing OrElse Not Forme.Visible Then Exit Sub
+                                      Minuteur.Stop()
+                                      If Fichier Is Nothing Then
+                                          CType(GetType(FileDialog).GetField("cancelButton", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Boite), Button).PerformClick()
+                                      Else
+                                          CType(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Boite), ComboBox).Text = Fichier
+                                          CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Boite), Button).PerformClick()
+                                      End If
+                                  End Sub
+        Minuteur.Start()
+        Try
+            Return Messages(Travail, DialogResult.Yes)
+        Finally
+            Minuteur.Stop()
+        End Try
+    End Function
+
     ''' <summary>Calls a private member of the form.</summary>
     Friend Function Appel(Objet As Object, Nom As String, ParamArray Arguments() As Object) As Object
         Return Objet.GetType().GetMethod(Nom, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Objet, Arguments)
