@@ -60,20 +60,177 @@ Partial Public Class frmAriane
 #End Region
 
 #Region "Tableau à pins"
+    ' Le tableau est la grille du noeud libre : numPinLargeur pas autour du cylindre (la circonférence),
+    ' numPinHauteur pas de haut. Le brin tracé va de pin en pin : ses points sont RouteX/RouteY(0 à NumHP - 1),
+    ' en cellules du cadre, X non ramené sur la circonférence ; RouteBrin donne le brin de chaque point.
+    ' Sens vaut 1 pendant le tracé d'un brin ; DemiParcours 1 quand BtnChgtSens l'a renvoyé à son départ.
+
+    ''' <summary>Un tableau neuf : la taille des compteurs, les deux rangs de pins (205), aucun brin.</summary>
     Private Sub InitPinPose()
+        With ZTC(0)
+            .Circonference = CInt(numPinLargeur.Value) : .Hauteur = CInt(numPinHauteur.Value)
+            .DimensionX = .Circonference * Gap2 + 1 : .DimensionY = .Hauteur * Gap2 + 1
+            ReDim .Cadre(.DimensionX - 1, .DimensionY - 1)
+            .RouteX = Nothing : .RouteY = Nothing : .RouteBrin = Nothing : .DPRoute = Nothing
+            .NumHP = 0 : .NbDP = 0 : .NbBrin = 0 : .NbCroise = 0 : .Strand = 0 : .Sens = 0 : .Pass = 0
+            ReDim ZTR(0).PoseMemoDepart(1, 0) : ZTR(0).DemiParcours = 0 : ZTR(0).Couleur = Couleur(0)
+            ' En bas une pin tous les numPinEcartement pas ; en haut les mêmes, décalées de numPinDecalage.
+            Dim Ecart As Integer = CInt(numPinEcartement.Value)
+            If Ecart > 0 Then
+                For x As Integer = 0 To .Circonference - 1 Step Ecart
+                    .Cadre(1 + x * Gap2, 0) = 205
+                    .Cadre(1 + Modulo(x + CInt(numPinDecalage.Value), .Circonference) * Gap2, .Hauteur * Gap2) = 205
+                Next
+            End If
+        End With
+        btnChgtSens.Visible = False
+        CreationImage()
+        PoseManuellePin(0, 0, 1, 205)
     End Sub
 
+    ''' <summary>Flag 1 : redessine le tableau et le brin tracé. Sinon, à la cellule X, Y du cadre : Code 205
+    ''' ou 230 y pose une pin, Code 220 y mène le brin (le premier point d'un brin marque son départ 220).</summary>
     Private Sub PoseManuellePin(ByVal X As Integer, ByVal Y As Integer, ByVal Flag As Integer, ByVal Code As Integer)
+        If ZTC(0).Cadre Is Nothing OrElse ZTC(0).Circonference = 0 Then Exit Sub
+        If Flag = 0 Then
+            With ZTC(0)
+                Select Case Code
+                    Case 205, 230
+                        If .Cadre(X, Y) = 0 Then .Cadre(X, Y) = Code
+                    Case 220
+                        If .Sens = 0 AndAlso ZTR(0).DemiParcours = 0 Then
+                            ' Un nouveau brin part de cette pin, dans sa couleur.
+                            .Strand += 1
+                            ReDim Preserve ZTR(0).PoseMemoDepart(1, .Strand - 1)
+                            ZTR(0).PoseMemoDepart(0, .Strand - 1) = X : ZTR(0).PoseMemoDepart(1, .Strand - 1) = Y
+                            .Pass = .Strand - 1 : ZTR(0).Couleur = Couleur(.Pass Mod Couleur.Length)
+                            .Cadre(X, Y) = 220
+                            AjoutPointPin(X, Y)
+                            .Sens = 1
+                        Else
+                            Dim Debut As Integer = DebutBrinPin()
+                            If .Sens = 0 Then
+                                ' Après le changement de sens : le brin déjà tracé est retourné, il finit à
+                                ' son départ et repart de là dans l'autre sens.
+                                Array.Reverse(.RouteX, Debut, .NumHP - Debut) : Array.Reverse(.RouteY, Debut, .NumHP - Debut)
+                                .Sens = 1
+                            ElseIf X = .X AndAlso Y = .Y Then
+                                ' La pin où le brin est déjà : il s'arrête là, ouvert.
+                                .Cadre(X, Y) = 220 : .Sens = 0 : ZTR(0).DemiParcours = 0
+                            End If
+                            If .Sens = 1 AndAlso Not (X = .X AndAlso Y = .Y) Then
+                                AjoutPointPin(.RouteX(.NumHP - 1) + PasVersPin(.RouteX(.NumHP - 1), .RouteY(.NumHP - 1), X, Y) * Gap2, Y)
+                                ' Revenu à la pin de son premier point : le brin est fermé.
+                                If X = Cellule(.RouteX(Debut), .DimensionX) AndAlso Y = .RouteY(Debut) Then .Sens = 0 : ZTR(0).DemiParcours = 0
+                            End If
+                        End If
+                        .X = X : .Y = Y
+                        BrinsPins()
+                        btnChgtSens.Visible = (.Sens = 1 AndAlso ZTR(0).DemiParcours = 0 AndAlso .NumHP - DebutBrinPin() > 1)
+                End Select
+            End With
+        End If
+        ' Le tableau, puis le brin, puis la position du tracé en cours.
+        If MyBitMap Is Nothing OrElse MyBitMap.Size <> TailleImage() Then CreationImage()
+        TracageCadre()
+        Dim G As Graphics = NouveauDessin
+        If G Is Nothing Then Exit Sub
+        With ZTC(0)
+            For i As Integer = 0 To .NumHP - 2
+                If .RouteBrin(i) <> .RouteBrin(i + 1) Then Continue For
+                Dim Teinte As Color = If(.RouteBrin(i) = .Pass, ZTR(0).Couleur, Couleur(.RouteBrin(i) Mod Couleur.Length))
+                Dim Trait As New Pen(Teinte, trackEpaisseur.Value) With {.StartCap = Drawing2D.LineCap.Round, .EndCap = Drawing2D.LineCap.Round}
+                Segment(G, Trait, New PointF((.RouteX(i) - 1) / Gap2, .RouteY(i) / Gap2), New PointF((.RouteX(i + 1) - 1) / Gap2, .RouteY(i + 1) / Gap2))
+            Next
+            G.ResetClip()
+            If .Sens = 1 OrElse ZTR(0).DemiParcours = 1 Then
+                Dim P As PointF = Ecran((.X - 1) / Gap2, .Y / Gap2)
+                Dim Rayon As Single = CSng(Math.Max(4, Pas() / 3))
+                G.DrawEllipse(New Pen(ZTR(0).Couleur, 2), P.X - Rayon, P.Y - Rayon, 2 * Rayon, 2 * Rayon)
+            End If
+        End With
+        pcbAriane.Refresh()
     End Sub
 
-    ''' <summary>Mode 2 : pose des pins et tracé du brin de pin en pin.</summary>
+    ''' <summary>Mode 2 : un clic sur un point de la grille y pose une pin ; chkPinTracage coché, un clic sur
+    ''' une pin y mène le brin.</summary>
     Private Sub SourisPins(ByVal e As MouseEventArgs)
+        If e.Button <> MouseButtons.Left OrElse ZTC(0).Cadre Is Nothing OrElse ZTC(0).Circonference = 0 Then Exit Sub
+        Dim P As PointF = Grille(e.Location)
+        Dim X As Integer = CInt(Math.Round(P.X)), Y As Integer = CInt(Math.Round(P.Y))
+        If X < 0 OrElse X > ZTC(0).Circonference OrElse Y < 0 OrElse Y > ZTC(0).Hauteur Then Exit Sub
+        ' Le bord droit est le bord gauche : le tableau fait le tour du cylindre.
+        X = 1 + Modulo(X, ZTC(0).Circonference) * Gap2 : Y *= Gap2
+        Dim Code As Integer = ZTC(0).Cadre(X, Y)
+        If chkPinTracage.Checked Then
+            If Code = 205 OrElse Code = 230 OrElse Code = 220 Then PoseManuellePin(X, Y, 0, 220)
+        ElseIf Code = 0 Then
+            PoseManuellePin(X, Y, 0, 230)
+        End If
+    End Sub
+
+    ''' <summary>Ajoute un point au brin en cours, en gardant la place que BtnChgtSens_Click écrit à NumHP.</summary>
+    Private Sub AjoutPointPin(ByVal X As Integer, ByVal Y As Integer)
+        With ZTC(0)
+            ReDim Preserve .RouteX(.NumHP + 1) : ReDim Preserve .RouteY(.NumHP + 1) : ReDim Preserve .RouteBrin(.NumHP + 1)
+            .RouteX(.NumHP) = X : .RouteY(.NumHP) = Y : .RouteBrin(.NumHP) = .Pass
+            .NumHP += 1
+        End With
+    End Sub
+
+    ''' <summary>Premier point du brin en cours dans la route.</summary>
+    Private Function DebutBrinPin() As Integer
+        Dim i As Integer = ZTC(0).NumHP
+        While i > 0 AndAlso ZTC(0).RouteBrin(i - 1) = ZTC(0).Pass
+            i -= 1
+        End While
+        Return i
+    End Function
+
+    ''' <summary>Colonnes de la grille du point X0, Y0 de la route à la pin X, Y du cadre, autour du cylindre :
+    ''' en diagonale de la grille quand un chemin l'est, sinon le plus court ; à égalité, dans le sens du
+    ''' segment précédent.</summary>
+    Private Function PasVersPin(ByVal X0 As Integer, ByVal Y0 As Integer, ByVal X As Integer, ByVal Y As Integer) As Integer
+        Dim C As Integer = ZTC(0).Circonference
+        Dim Dy As Integer = Math.Abs(Y - Y0) \ Gap2
+        Dim Base As Integer = Modulo((X - X0) \ Gap2, C)
+        Dim Avant As Integer = 1
+        If ZTC(0).NumHP > 1 AndAlso ZTC(0).RouteBrin(ZTC(0).NumHP - 2) = ZTC(0).Pass Then Avant = Math.Sign(X0 - ZTC(0).RouteX(ZTC(0).NumHP - 2))
+        Dim Choix As Integer = Base, Meilleur As Integer = Integer.MaxValue
+        For k As Integer = -(Dy \ C) - 1 To Dy \ C + 1
+            Dim Dx As Integer = Base + k * C
+            Dim Cout As Integer = If(Math.Abs(Dx) = Dy AndAlso Dy > 0, 0, 1000 + 2 * Math.Abs(Dx)) + If(Math.Sign(Dx) = Avant, 0, 1)
+            If Cout < Meilleur Then Meilleur = Cout : Choix = Dx
+        Next
+        Return Choix
+    End Function
+
+    ''' <summary>Les demi-passes et les brins du tracé, ce qu'un noeud libre doit avoir pour être calculé et
+    ''' dessiné ; le pas à pas va jusqu'à la dernière.</summary>
+    Private Sub BrinsPins()
+        With ZTC(0)
+            Dim Debuts As New List(Of Integer), Brins As New HashSet(Of Integer)
+            For i As Integer = 0 To .NumHP - 2
+                If .RouteBrin(i) = .RouteBrin(i + 1) Then Debuts.Add(i) : Brins.Add(.RouteBrin(i))
+            Next
+            .DPRoute = Debuts.ToArray() : .NbDP = Debuts.Count : .NbBrin = Brins.Count
+            ZTR(0).DPEnCours = .NbDP
+        End With
     End Sub
 #End Region
 
 #Region "Fichiers"
+    ''' <summary>Le nom du fichier .Ari du tableau à pins (ArianeSauve) ; la route y va sans la place laissée
+    ''' après son dernier point.</summary>
     Private Function SaisieFichier() As DialogResult
-        Return DialogResult.Cancel
+        With ZTC(0)
+            If .NumHP > 0 Then
+                ReDim Preserve .RouteX(.NumHP - 1) : ReDim Preserve .RouteY(.NumHP - 1) : ReDim Preserve .RouteBrin(.NumHP - 1)
+            End If
+        End With
+        ArianeSauve.InitialDirectory = Configuration.RepertoireTravail : ArianeSauve.FileName = ""
+        ArianeSauve.DefaultExt = "Ari" : ArianeSauve.Filter = "Ari|*.Ari" : ArianeSauve.OverwritePrompt = True
+        Return ArianeSauve.ShowDialog()
     End Function
 
     Private Function OuvertureFichierAriV3() As Boolean
