@@ -217,7 +217,7 @@ Partial Public Class frmAriane
             Dim Proprietaire As NumericUpDown = Compteur
             For Each Partie As Control In Compteur.Controls
                 If Partie.GetType().Name = "UpDownSpinner" Then
-                    AddHandler Partie.MouseUp, Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Proprietaire, {EventArgs.Empty})
+                    AddHandler Partie.Click, Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Proprietaire, {EventArgs.Empty})
                 End If
             Next
         Next
