@@ -376,10 +376,9 @@ Partial Public Class frmAriane
 #Region "Dessin"
     ''' <summary>Taille en pixels d'un pas de la grille, en largeur (l'angle de la grille donne la hauteur).</summary>
     Private Function Pas() As Double
-        Dim Taux() As Integer = {100, 100, 125, 150, 175, 200, 250, 300, 350, 400, 500, 600, 700, 800}
-        Dim Niveau As Integer = Math.Max(0, Math.Min(ZTR(0).Zoom, Taux.Length - 1))
+        ' Le zoom est le Tag de son choix : 1 normal, n fois plus grand.
         ZTR(0).LgCroise = trackCroise.Value
-        Return ZTR(0).LgCroise * Taux(Niveau) / 100
+        Return ZTR(0).LgCroise * Math.Max(1, ZTR(0).Zoom)
     End Function
 
     ''' <summary>Point de l'image d'une position de la grille (X colonnes, Y rangs depuis le bas).</summary>
