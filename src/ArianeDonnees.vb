@@ -118,6 +118,7 @@ Public Module ArianeDonnees
         Public Grille As Byte = 45
     End Class
 
-    Public Configuration As New Reglage
+    ''' <summary>Lue au premier accès au module, donc avant FrmAriane_Load.</summary>
+    Public Configuration As Reglage = ArianeDivers.SerialCharge()
 
 End Module

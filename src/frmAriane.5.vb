@@ -340,6 +340,8 @@ Partial Public Class frmAriane
 #End Region
 #Region "Quitter"
     Private Sub QuitterToolMenu_Click(sender As Object, e As EventArgs) Handles QuitterToolMenu.Click
+        ' La fermeture de la fenêtre passe par ArretAriane (FrmAriane_FormClosed).
+        Close()
     End Sub
 #End Region
 #Region "Mode de tracé et type de noeud"
@@ -359,15 +361,31 @@ Partial Public Class frmAriane
 #End Region
 #Region "Timers"
     Private Sub Timer_Tick(sender As Object, e As EventArgs) Handles Timer.Tick
+        ' Fin de l'écran d'accueil, une seule fois.
+        MainLayoutPanel.Visible = False
+        Timer.Enabled = False
     End Sub
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
+        ' En version d'évaluation, le label de licence revient au texte gardé dans son Tag.
+        If ZTR(0).Reponse = 0 Then
+            lblLicence.Text = lblLicence.Tag
+        Else
+            Timer1.Enabled = False
+        End If
     End Sub
 
     Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
     End Sub
 
     Private Sub Timer3_Tick(sender As Object, e As EventArgs) Handles Timer3.Tick
+        ' Attend la fermeture du formulaire de licence (DebutThread = 1), puis contrôle de nouveau
+        ' la licence pour que le label suive.
+        If ZTR(0).DebutThread = 0 Then Exit Sub
+        Timer3.Enabled = False
+        RemoveHandler Serial.FinDuThread, AddressOf FinDuThreadEventHandler
+        AddHandler Serial.FinDuThread, AddressOf FinDuThreadEventHandler
+        DemarrageThreadAriane()
     End Sub
 
     Private Sub Timer4_Tick(sender As Object, e As EventArgs) Handles Timer4.Tick
