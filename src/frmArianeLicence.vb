@@ -94,7 +94,6 @@ Public Class frmArianeLicence
         If sender.Text.Length < 3 Then
             ErrorProvider.SetError(sender, MessageRessource.GetString("Message39"))
             Beep()
-            sender.Select()
         Else
             ErrorProvider.Clear()
             Indic = (Indic Or sender.Tag)
@@ -116,7 +115,6 @@ Public Class frmArianeLicence
             Exit Sub
         End If
         Beep()
-        txtMail.Select()
     End Sub
 
     Private Sub txtCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtCode.Validating
@@ -131,7 +129,10 @@ Public Class frmArianeLicence
             frmAriane.DemandeToolStripMenuItem.Text = MessageRessource.GetString("Message34")
             frmAriane.numEmpilementBas.Enabled = False
             frmAriane.numEmpilementHaut.Enabled = False
-            Cancel_Click(sender, e)
+            ' Fermer le formulaire valide de nouveau ses boîtes : vidée, celle-ci ne relance pas la remise à
+            ' zéro. La fermeture attend la fin de l'événement en cours (le clic qui a validé la boîte).
+            txtCode.Text = ""
+            BeginInvoke(New Action(Sub() Cancel_Click(sender, e)))
             Licence.SerialSauve()
             Licence.Verif(1, Configuration.Ctrl)
             Licence.SerialSauve()
@@ -139,7 +140,6 @@ Public Class frmArianeLicence
         If txtCode.Text.Length < 10 Then
             ErrorProvider.SetError(txtCode, MessageRessource.GetString("Message35"))
             Beep()
-            txtCode.Select()
         Else
             Indic = (Indic Or sender.Tag)
         End If
