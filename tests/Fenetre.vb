@@ -25,6 +25,13 @@ Friend Module Fenetre
             Fil.SetApartmentState(ApartmentState.STA)
             Fil.IsBackground = True
             Fil.Start()
+            ' The windows are disposed on their thread before the domain unloads: under Mono, a
+            ' tool strip finalized with its window still alive throws from the finalizer.
+            AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() Executer(Sub()
+                                                                             Dim Formes As New List(Of Form)
+                                                                             For Each F As Form In Application.OpenForms : Formes.Add(F) : Next
+                                                                             For Each F In Formes : F.Dispose() : Next
+                                                                         End Sub)
         End If
         Dim Erreur As Exception = Nothing
         Dim Fini As New ManualResetEventSlim
