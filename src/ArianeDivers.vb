@@ -67,7 +67,7 @@ Public Class ArianeDivers
         For Each Champ In GetType(Reglage).GetFields()
             Lignes.Add(Champ.Name & "=" & Convert.ToString(Champ.GetValue(Configuration)))
         Next
-        File.WriteAllLines(Fichier, Lignes, Encoding.UTF8)
+        File.WriteAllLines(Fichier, Lignes, New UTF8Encoding(False))
         VersionFichier = My.Application.Info.Version.ToString
     End Sub
 

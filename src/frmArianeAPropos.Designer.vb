@@ -49,7 +49,7 @@ Partial Class frmArianeAPropos
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "A propos"
     End Sub
     Friend WithEvents lblProduit As System.Windows.Forms.Label

@@ -119,7 +119,7 @@ Partial Class frmArianeConfiguration
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Configuration"
     End Sub
     Friend WithEvents lblRepertoire As System.Windows.Forms.Label

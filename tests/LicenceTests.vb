@@ -13,7 +13,6 @@ Public Class LicenceTests
         Return Ressource.GetString("Message" & Numero)
     End Function
 
-    ''' <summary>Aide > Demande de licence (ou saisie du code si le menu a le Tag 1).</summary>
     Private Shared Function Licence(Tag As Integer) As frmArianeLicence
         Dim F = Ariane()
         F.DemandeToolStripMenuItem.Tag = Tag
@@ -23,230 +22,238 @@ Public Class LicenceTests
     End Function
 
     Private Shared Function Valider(L As frmArianeLicence, Boite As TextBox, Texte As String) As String
+        Boite.Select()
         Boite.Text = Texte
-        Appel(L, If(Boite Is L.txtMail, "txtMail_Validating", If(Boite Is L.txtCode, "txtCode_Validating", "txtNom_Validating")), Boite, New CancelEventArgs)
+        Appel(L, "txt" & If(Boite Is L.txtMail, "Mail", If(Boite Is L.txtCode, "Code", "Nom")) & "_Validating", Boite, New CancelEventArgs)
         Return If(L.IsDisposed, "", L.ErrorProvider.GetError(Boite))
     End Function
 
+    Private Shared Function Fil() As Thread
+        Return GetType(frmAriane).GetField("NouveauThread", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+    End Function
+
     Private Shared Sub AttendreLeFil()
-        Dim Fil = CType(GetType(frmAriane).GetField("NouveauThread", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Thread)
         Dim Fin = Date.Now.AddSeconds(3)
         Do While Fil.IsAlive And Date.Now < Fin : Attendre(20) : Loop
         Attendre(50)
     End Sub
 
+    Private Shared Sub Noms()
+        Configuration.LicenceNom = "Dupont" : Configuration.LicencePrenom = "Jean" : Configuration.LicenceEmail = "jean@dupont.fr"
+    End Sub
+
     <Fact>
     Public Sub LeDemarrageDonneLaVersionDEvaluationEtLAccueilPartSeul()
         Executer(Sub()
-                     Dim F = Ariane()
-                     Assert.Equal(1, ZTR(0).Info) : Assert.Equal(0, ZTR(0).Reponse) : Assert.Equal(1, ZTR(0).Poursuite)
-                     Dim Fin = Date.Now.AddSeconds(5)
-                     Do While F.Timer.Enabled And Date.Now < Fin : Attendre(50) : Loop
-                     Assert.False(F.Timer.Enabled)
-                     Assert.False(F.MainLayoutPanel.Visible)
-                     Assert.Equal(CStr(F.lblLicence.Tag), F.lblLicence.Text)
-                 End Sub)
+            Dim F = Ariane()
+            Assert.Equal(1, ZTR(0).Info) : Assert.Equal(0, ZTR(0).Reponse) : Assert.Equal(1, ZTR(0).Poursuite)
+            Dim Fin = Date.Now.AddSeconds(5)
+            Do While F.Timer.Enabled And Date.Now < Fin : Attendre(50) : Loop
+            Assert.False(F.Timer.Enabled)
+            Assert.False(F.MainLayoutPanel.Visible)
+            Assert.Equal(CStr(F.lblLicence.Tag), F.lblLicence.Text)
+        End Sub)
     End Sub
 
     <Fact>
     Public Sub LeLabelDeLicenceSuitLEtat()
         Executer(Sub()
-                     Dim F = Ariane()
-                     F.lblLicence.Text = ""
-                     Appel(F, "Timer1_Tick", F.Timer1, EventArgs.Empty)
-                     Assert.Equal(CStr(F.lblLicence.Tag), F.lblLicence.Text)
-                     ' La fin du fil arrive d'un autre fil et passe par la fenêtre.
-                     Dim Fil As New Thread(Sub() Appel(F, "FinDuThreadEventHandler", "Version enregistrée : test", 1000))
-                     Fil.Start()
-                     Do While Fil.IsAlive : Attendre(20) : Loop
-                     Assert.Equal("Version enregistrée : test", F.lblLicence.Text)
-                     Assert.False(F.DemoToolStripMenuItem.Available)
-                     ZTR(0).Reponse = 1
-                     Try
-                         Appel(F, "Timer1_Tick", F.Timer1, EventArgs.Empty)
-                         Assert.False(F.Timer1.Enabled)
-                         Assert.Equal("Version enregistrée : test", F.lblLicence.Text)
-                         Assert.Equal(0, Appel(F, "Verification"))
-                         Assert.Equal(0, ZTR(0).Poursuite)
-                     Finally
-                         ZTR(0).Reponse = 0
-                     End Try
-                     Assert.Equal(0, Appel(F, "Verification"))
-                     Assert.Equal(1, ZTR(0).Poursuite) : Assert.Equal(1, ZTR(0).Info)
-                     Appel(F, "FinDuThreadEventHandler", "Version d'évaluation", 6000)
-                     Assert.True(F.DemoToolStripMenuItem.Available) : Assert.True(F.Timer1.Enabled)
-                 End Sub)
+            Dim F = Ariane()
+            F.lblLicence.Text = ""
+            Appel(F, "Timer1_Tick", F.Timer1, EventArgs.Empty)
+            Assert.Equal(CStr(F.lblLicence.Tag), F.lblLicence.Text)
+            Dim Autre As New Thread(Sub() Appel(F, "FinDuThreadEventHandler", "Version enregistrée : test", 1000))
+            Autre.Start()
+            Do While Autre.IsAlive : Attendre(20) : Loop
+            Assert.Equal("Version enregistrée : test", F.lblLicence.Text)
+            Assert.False(F.DemoToolStripMenuItem.Available)
+            ZTR(0).Reponse = 1
+            Try
+                Appel(F, "Timer1_Tick", F.Timer1, EventArgs.Empty)
+                Assert.False(F.Timer1.Enabled)
+                Assert.Equal("Version enregistrée : test", F.lblLicence.Text)
+                Assert.Equal(0, Appel(F, "Verification"))
+                Assert.Equal(0, ZTR(0).Poursuite)
+            Finally
+                ZTR(0).Reponse = 0
+            End Try
+            Assert.Equal(0, Appel(F, "Verification"))
+            Assert.Equal(1, ZTR(0).Poursuite) : Assert.Equal(1, ZTR(0).Info)
+            Appel(F, "FinDuThreadEventHandler", "Version d'évaluation", 6000)
+            Assert.True(F.DemoToolStripMenuItem.Available) : Assert.True(F.Timer1.Enabled)
+        End Sub)
     End Sub
 
     <Fact>
     Public Sub LeCodeEnregistreEstControleAuDemarrage()
         Executer(Sub()
-                     Dim F = Ariane()
-                     Dim S As New ArianeDivers
-                     Configuration.LicenceCode = "ABCD-EFGH-IJKL-MNOP"
-                     S.SerialSauve()
-                     Configuration.Ctrl = "autre"
-                     Appel(F, "DemarrageCtrlCode")
-                     Assert.Equal(0, ZTR(0).SansModif) : Assert.Equal(0, ZTR(0).Reponse)
-                     S.Verif(1, Configuration.Ctrl)
-                     Appel(F, "DemarrageCtrlCode")
-                     Assert.Equal(1, ZTR(0).SansModif) : Assert.Equal(0, ZTR(0).Reponse)
-                     Assert.Equal(0, S.Verif(0, ""))
-                     Assert.Equal(0, S.EtatLicence())
-                     Configuration.LicenceCode = ""
-                 End Sub)
+            Dim F = Ariane()
+            Dim S As New ArianeDivers
+            Configuration.LicenceCode = "ABCD-EFGH-IJKL-MNOP"
+            S.SerialSauve()
+            Configuration.Ctrl = "autre"
+            Appel(F, "DemarrageCtrlCode")
+            Assert.Equal(0, ZTR(0).SansModif) : Assert.Equal(0, ZTR(0).Reponse)
+            S.Verif(1, Configuration.Ctrl)
+            Appel(F, "DemarrageCtrlCode")
+            Assert.Equal(1, ZTR(0).SansModif) : Assert.Equal(0, ZTR(0).Reponse)
+            Assert.Equal(0, S.Verif(0, ""))
+            Assert.Equal(0, S.EtatLicence())
+            Configuration.LicenceCode = ""
+        End Sub)
     End Sub
 
     <Fact>
     Public Sub LaDemandeControleChaqueChamp()
         Executer(Sub()
-                     Dim L = Licence(0)
-                     Assert.Equal(Msg(39), Valider(L, L.txtNom, "ab"))
-                     Assert.Equal("", Valider(L, L.txtNom, "Dupont"))
-                     Assert.Equal(Msg(39), Valider(L, L.txtPrenom, ""))
-                     Assert.Equal(Msg(36), Valider(L, L.txtMail, "a@b.fr"))
-                     Assert.Equal(Msg(37), Valider(L, L.txtMail, "jeandupont.fr"))
-                     Assert.Equal(Msg(38), Valider(L, L.txtMail, "jean@dupont"))
-                     Assert.Equal("", Valider(L, L.txtMail, "jean@dupont.fr"))
-                     L.Close()
-                 End Sub)
+            Dim L = Licence(0)
+            Assert.Equal(Msg(39), Valider(L, L.txtNom, "ab"))
+            Assert.Equal("", Valider(L, L.txtNom, "Dupont"))
+            Assert.Equal(Msg(39), Valider(L, L.txtPrenom, ""))
+            Assert.Equal("", Valider(L, L.txtPrenom, "Jean"))
+            Assert.Equal(Msg(36), Valider(L, L.txtMail, "a@b.fr"))
+            Assert.Equal(Msg(37), Valider(L, L.txtMail, "jeandupont.fr"))
+            Assert.Equal(Msg(38), Valider(L, L.txtMail, "jean@dupont"))
+            Assert.Equal("", Valider(L, L.txtMail, "jean@dupont.fr"))
+            L.Close()
+        End Sub)
     End Sub
 
     <Fact>
     Public Sub LeBoutonFichierEcritLaDemandeEtPasseALaSaisieDuCode()
         Executer(Sub()
-                     Dim F = Ariane()
-                     Dim Fichier = Path.Combine(Path.GetDirectoryName(GetType(frmAriane).Assembly.Location), "Ariane email.txt")
-                     File.Delete(Fichier)
-                     Dim L = Licence(0)
-                     Valider(L, L.txtNom, "Dupont") : Valider(L, L.txtPrenom, "Jean") : Valider(L, L.txtMail, "jean@dupont.fr")
-                     Appel(L, "btnemail_Click", L.btnFichier, EventArgs.Empty)
-                     Dim Lignes = File.ReadAllLines(Fichier)
-                     Assert.Equal(Msg(27), Lignes(0))
-                     Assert.Equal(Msg(28) & My.Computer.Name, Lignes(1))
-                     Assert.Equal(Msg(30) & "Dupont", Lignes(3))
-                     Assert.Equal(Msg(31) & "Jean", Lignes(4))
-                     Assert.Equal(Msg(32) & "jean@dupont.fr", Lignes(5))
-                     Assert.Equal(Msg(33), F.DemandeToolStripMenuItem.Text)
-                     Assert.Equal(1, CInt(F.DemandeToolStripMenuItem.Tag))
-                     Assert.True(L.IsDisposed)
-                     Assert.Equal("Dupont", ArianeDivers.SerialCharge().LicenceNom)
-                     ' Timer3 voit la fermeture et contrôle de nouveau : le label reste en évaluation.
-                     Assert.Equal(1, ZTR(0).DebutThread)
-                     Appel(F, "Timer3_Tick", F.Timer3, EventArgs.Empty)
-                     Assert.False(F.Timer3.Enabled)
-                     AttendreLeFil()
-                     Assert.Equal(0, ZTR(0).Reponse)
-                     Assert.Equal("Version d'évaluation", F.lblLicence.Text)
-                 End Sub)
+            Dim F = Ariane()
+            Dim Fichier = Path.Combine(Path.GetDirectoryName(GetType(frmAriane).Assembly.Location), "Ariane email.txt")
+            File.Delete(Fichier)
+            Dim L = Licence(0)
+            Valider(L, L.txtNom, "Dupont") : Valider(L, L.txtPrenom, "Jean") : Valider(L, L.txtMail, "jean@dupont.fr")
+            Appel(L, "btnemail_Click", L.btnFichier, EventArgs.Empty)
+            Dim Lignes = File.ReadAllLines(Fichier)
+            Assert.Equal(Msg(27), Lignes(0))
+            Assert.Equal(Msg(28) & My.Computer.Name, Lignes(1))
+            Assert.Equal(Msg(30) & "Dupont", Lignes(3))
+            Assert.Equal(Msg(31) & "Jean", Lignes(4))
+            Assert.Equal(Msg(32) & "jean@dupont.fr", Lignes(5))
+            Assert.Equal(Msg(33), F.DemandeToolStripMenuItem.Text)
+            Assert.Equal(1, CInt(F.DemandeToolStripMenuItem.Tag))
+            Assert.True(L.IsDisposed)
+            Assert.Equal("Dupont", ArianeDivers.SerialCharge().LicenceNom)
+            Assert.Equal(1, ZTR(0).DebutThread)
+            Appel(F, "Timer3_Tick", F.Timer3, EventArgs.Empty)
+            Assert.False(F.Timer3.Enabled)
+            AttendreLeFil()
+            Assert.Equal(0, ZTR(0).Reponse)
+            Assert.Equal("Version d'évaluation", F.lblLicence.Text)
+        End Sub)
     End Sub
 
     <Fact>
     Public Sub UnCodeSaisiEstRefuse()
         Executer(Sub()
-                     Dim F = Ariane()
-                     Configuration.LicenceNom = "Dupont" : Configuration.LicencePrenom = "Jean" : Configuration.LicenceEmail = "jean@dupont.fr"
-                     Dim L = Licence(1)
-                     Assert.True(L.txtCode.Visible) : Assert.False(L.txtNom.Enabled)
-                     Assert.Equal(Msg(35), Valider(L, L.txtCode, "court"))
-                     L.txtCode.Text = "ABCD-EFGH-IJKL-MNOP"
-                     Appel(L, "btnemail_Click", L.btnemail, EventArgs.Empty)
-                     Assert.Equal(0, ZTR(0).SansModif)
-                     Appel(F, "Timer3_Tick", F.Timer3, EventArgs.Empty)
-                     AttendreLeFil()
-                     Assert.Equal(0, ZTR(0).Reponse) : Assert.Equal(1, ZTR(0).Poursuite)
-                     Configuration.LicenceCode = ""
-                 End Sub)
+            Dim F = Ariane()
+            Noms()
+            Dim L = Licence(1)
+            Assert.True(L.txtCode.Visible) : Assert.False(L.txtNom.Enabled)
+            Assert.Equal(Msg(35), Valider(L, L.txtCode, "court"))
+            L.txtCode.Text = "ABCD-EFGH-IJKL-MNOP"
+            Appel(L, "btnemail_Click", L.btnemail, EventArgs.Empty)
+            Assert.Equal(0, ZTR(0).SansModif)
+            Appel(F, "Timer3_Tick", F.Timer3, EventArgs.Empty)
+            AttendreLeFil()
+            Assert.Equal(0, ZTR(0).Reponse) : Assert.Equal(1, ZTR(0).Poursuite)
+            Configuration.LicenceCode = ""
+        End Sub)
     End Sub
 
     <Fact>
     Public Sub RazRemetLaDemandeAZero()
         Executer(Sub()
-                     Dim F = Ariane()
-                     Configuration.LicenceNom = "Dupont" : Configuration.LicencePrenom = "Jean" : Configuration.LicenceEmail = "jean@dupont.fr"
-                     Dim L = Licence(1)
-                     Valider(L, L.txtCode, "raz")
-                     Assert.True(L.IsDisposed)
-                     Assert.Equal("", Configuration.LicenceNom & Configuration.LicencePrenom & Configuration.LicenceEmail)
-                     Assert.Equal("", ArianeDivers.SerialCharge().LicenceNom)
-                     Assert.Equal(0, CInt(F.DemandeToolStripMenuItem.Tag))
-                     Assert.Equal(Msg(34), F.DemandeToolStripMenuItem.Text)
-                     F.numEmpilementBas.Enabled = True : F.numEmpilementHaut.Enabled = True
-                 End Sub)
+            Dim F = Ariane()
+            Noms()
+            Dim L = Licence(1)
+            Valider(L, L.txtCode, "raz")
+            Attendre(100)
+            Assert.True(L.IsDisposed)
+            Assert.Equal("", Configuration.LicenceNom & Configuration.LicencePrenom & Configuration.LicenceEmail)
+            Assert.Equal("", ArianeDivers.SerialCharge().LicenceNom)
+            Assert.Equal(0, CInt(F.DemandeToolStripMenuItem.Tag))
+            Assert.Equal(Msg(34), F.DemandeToolStripMenuItem.Text)
+            F.numEmpilementBas.Enabled = True : F.numEmpilementHaut.Enabled = True
+        End Sub)
     End Sub
 
     <Fact>
     Public Sub LesNomsSurviventAUnRedemarrage()
         Executer(Sub()
-                     Ariane()
-                     Configuration.LicenceNom = "Martin" : Configuration.LicencePrenom = "Anne" : Configuration.LicenceEmail = "anne@martin.fr"
-                     Call New ArianeDivers().SerialSauve()
-                     Dim Relu = ArianeDivers.SerialCharge()
-                     Assert.Equal("Martin|Anne|anne@martin.fr", Relu.LicenceNom & "|" & Relu.LicencePrenom & "|" & Relu.LicenceEmail)
-                 End Sub)
+            Ariane()
+            Noms()
+            Call New ArianeDivers().SerialSauve()
+            Dim Relu = ArianeDivers.SerialCharge()
+            Assert.Equal("Dupont Jean jean@dupont.fr", Relu.LicenceNom & " " & Relu.LicencePrenom & " " & Relu.LicenceEmail)
+        End Sub)
     End Sub
 
     <Fact>
     Public Sub LEnregistrementEstRefuseEnEvaluation()
         Executer(Sub()
-                     Dim F = Ariane()
-                     Assert.Contains(Msg(52), Messages(Sub() Appel(F, "EnregistrerToolStripButton_Click", F.EnregistrerToolStripButton, EventArgs.Empty)))
-                     Assert.Contains(Msg(52), Messages(Sub() Appel(F, "JpgTool_Click", F.JpgTool, EventArgs.Empty)))
-                     Assert.Contains("Erreur de test", Messages(Sub() Appel(F, "GestionErreur", New Exception("Erreur de test"), 0, 0, 0, 0)))
-                     Assert.True(F.Visible)
-                 End Sub)
+            Dim F = Ariane()
+            Assert.Contains(Msg(52), Messages(Sub() Appel(F, "EnregistrerToolStripButton_Click", F.EnregistrerToolStripButton, EventArgs.Empty)))
+            Assert.Contains(Msg(52), Messages(Sub() Appel(F, "JpgTool_Click", F.JpgTool, EventArgs.Empty)))
+            Assert.Contains("Erreur de test", Messages(Sub() Appel(F, "GestionErreur", New Exception("Erreur de test"), 0, 0, 0, 0)))
+            Assert.True(F.Visible)
+        End Sub)
     End Sub
 
     <Fact>
     Public Sub LaConfigurationSertAuDemarrageSuivant()
         Executer(Sub()
-                     Dim F = Ariane()
-                     Appel(F, "ConfigurationToolStripMenuItem_Click", F.ConfigurationToolStripMenuItem, EventArgs.Empty)
-                     Dim C = Global.Ariane.My.MyProject.Forms.frmArianeConfiguration
-                     Assert.Equal(12, C.numEcartement.Maximum)
-                     C.numEmpilement.Value = 11
-                     Appel(C, "BtnOK_Click", C.btnOK, EventArgs.Empty)
-                     Assert.True(C.IsDisposed)
-                     Try
-                         Configuration = ArianeDivers.SerialCharge()
-                         Assert.Equal(11, Configuration.Empilement)
-                         Dim Suivant As New frmAriane
-                         Suivant.Show() : Attendre(200)
-                         Assert.Equal(11, Suivant.numEmpilementBas.Value)
-                         Suivant.Close()
-                     Finally
-                         Configuration.Empilement = 9
-                         Call New ArianeDivers().SerialSauve()
-                     End Try
-                 End Sub)
+            Dim F = Ariane()
+            Appel(F, "ConfigurationToolStripMenuItem_Click", F.ConfigurationToolStripMenuItem, EventArgs.Empty)
+            Dim C = Global.Ariane.My.MyProject.Forms.frmArianeConfiguration
+            Assert.Equal(12, C.numEcartement.Maximum)
+            C.numEmpilement.Value = 11
+            Appel(C, "BtnOK_Click", C.btnOK, EventArgs.Empty)
+            Assert.True(C.IsDisposed)
+            Try
+                Configuration = ArianeDivers.SerialCharge()
+                Assert.Equal(11, Configuration.Empilement)
+                Dim Suivant As New frmAriane
+                Suivant.Show() : Attendre(200)
+                Assert.Equal(11, Suivant.numEmpilementBas.Value)
+                Suivant.Close()
+            Finally
+                Configuration.Empilement = 9
+                Call New ArianeDivers().SerialSauve()
+            End Try
+        End Sub)
     End Sub
 
     <Fact>
     Public Sub AProposMontreLeNomEtLaVersion()
         Executer(Sub()
-                     Dim F = Ariane()
-                     Appel(F, "AProposDArianeToolStripMenuItem_Click", F.AProposDArianeToolStripMenuItem, EventArgs.Empty)
-                     Dim A = Global.Ariane.My.MyProject.Forms.frmArianeAPropos
-                     Assert.True(A.Visible)
-                     Assert.Equal("Ariane", A.lblProduit.Text)
-                     Assert.Contains(GetType(frmAriane).Assembly.GetName().Version.ToString(), A.lblVersion.Text)
-                     A.Close()
-                 End Sub)
+            Dim F = Ariane()
+            Appel(F, "AProposDArianeToolStripMenuItem_Click", F.AProposDArianeToolStripMenuItem, EventArgs.Empty)
+            Dim A = Global.Ariane.My.MyProject.Forms.frmArianeAPropos
+            Assert.True(A.Visible)
+            Assert.Equal("Ariane", A.lblProduit.Text)
+            Assert.Contains(GetType(frmAriane).Assembly.GetName().Version.ToString(), A.lblVersion.Text)
+            A.Close()
+        End Sub)
     End Sub
 
     <Fact>
     Public Sub QuitterFermeLaFenetreEtSonFil()
         Executer(Sub()
-                     Ariane()
-                     Dim Autre As New frmAriane
-                     Autre.Show() : Attendre(200)
-                     Dim Fil = CType(GetType(frmAriane).GetField("NouveauThread", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Thread)
-                     File.Delete(ArianeDivers.FichierConfiguration())
-                     Appel(Autre, "QuitterToolMenu_Click", Autre.QuitterToolMenu, EventArgs.Empty)
-                     Assert.True(Autre.IsDisposed)
-                     Assert.False(Fil.IsAlive)
-                     Assert.True(File.Exists(ArianeDivers.FichierConfiguration()))
-                 End Sub)
+            Ariane()
+            Dim Autre As New frmAriane
+            Autre.Show() : Attendre(200)
+            Dim Controle = Fil()
+            File.Delete(ArianeDivers.FichierConfiguration())
+            Appel(Autre, "QuitterToolMenu_Click", Autre.QuitterToolMenu, EventArgs.Empty)
+            Assert.True(Autre.IsDisposed)
+            Assert.False(Controle.IsAlive)
+            Assert.True(File.Exists(ArianeDivers.FichierConfiguration()))
+        End Sub)
     End Sub
 
 End Class
