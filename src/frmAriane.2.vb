@@ -162,7 +162,8 @@ Partial Public Class frmAriane
                             .Strand += 1
                             ReDim Preserve ZTR(0).PoseMemoDepart(1, .Strand - 1)
                             ZTR(0).PoseMemoDepart(0, .Strand - 1) = X : ZTR(0).PoseMemoDepart(1, .Strand - 1) = Y
-                            .Pass = .Strand - 1 : ZTR(0).Couleur = Couleur(.Pass Mod Couleur.Length)
+                            ' Son numéro suit celui du dernier brin de la route (un tableau ouvert a déjà les siens).
+                            .Pass = If(.NumHP > 0, .RouteBrin(.NumHP - 1) + 1, 0) : ZTR(0).Couleur = Couleur(.Pass Mod Couleur.Length)
                             .Cadre(X, Y) = 220
                             AjoutPointPin(X, Y)
                             .Sens = 1
