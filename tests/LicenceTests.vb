@@ -14,7 +14,7 @@ Public Class LicenceTests
     End Function
 
     Private Shared Function Licence(Tag As Integer) As frmArianeLicence
-        Dim F = Ariane()
+        Dim F = FenetreAriane()
         F.DemandeToolStripMenuItem.Tag = Tag
         Appel(F, "DemandeToolStripMenuItem_Click", F.DemandeToolStripMenuItem, EventArgs.Empty)
         Attendre(100)
@@ -45,7 +45,7 @@ Public Class LicenceTests
     <Fact>
     Public Sub LeDemarrageDonneLaVersionDEvaluationEtLAccueilPartSeul()
         Executer(Sub()
-            Dim F = Ariane()
+            Dim F = FenetreAriane()
             Assert.Equal(1, ZTR(0).Info) : Assert.Equal(0, ZTR(0).Reponse) : Assert.Equal(1, ZTR(0).Poursuite)
             Dim Fin = Date.Now.AddSeconds(5)
             Do While F.Timer.Enabled And Date.Now < Fin : Attendre(50) : Loop
@@ -58,7 +58,7 @@ Public Class LicenceTests
     <Fact>
     Public Sub LeLabelDeLicenceSuitLEtat()
         Executer(Sub()
-            Dim F = Ariane()
+            Dim F = FenetreAriane()
             F.lblLicence.Text = ""
             Appel(F, "Timer1_Tick", F.Timer1, EventArgs.Empty)
             Assert.Equal(CStr(F.lblLicence.Tag), F.lblLicence.Text)
@@ -87,7 +87,7 @@ Public Class LicenceTests
     <Fact>
     Public Sub LeCodeEnregistreEstControleAuDemarrage()
         Executer(Sub()
-            Dim F = Ariane()
+            Dim F = FenetreAriane()
             Dim S As New ArianeDivers
             Configuration.LicenceCode = "ABCD-EFGH-IJKL-MNOP"
             S.SerialSauve()
@@ -122,7 +122,7 @@ Public Class LicenceTests
     <Fact>
     Public Sub LeBoutonFichierEcritLaDemandeEtPasseALaSaisieDuCode()
         Executer(Sub()
-            Dim F = Ariane()
+            Dim F = FenetreAriane()
             Dim Fichier = Path.Combine(Path.GetDirectoryName(GetType(frmAriane).Assembly.Location), "Ariane email.txt")
             File.Delete(Fichier)
             Dim L = Licence(0)
@@ -150,7 +150,7 @@ Public Class LicenceTests
     <Fact>
     Public Sub UnCodeSaisiEstRefuse()
         Executer(Sub()
-            Dim F = Ariane()
+            Dim F = FenetreAriane()
             Noms()
             Dim L = Licence(1)
             Assert.True(L.txtCode.Visible) : Assert.False(L.txtNom.Enabled)
@@ -168,7 +168,7 @@ Public Class LicenceTests
     <Fact>
     Public Sub RazRemetLaDemandeAZero()
         Executer(Sub()
-            Dim F = Ariane()
+            Dim F = FenetreAriane()
             Noms()
             Dim L = Licence(1)
             Valider(L, L.txtCode, "raz")
@@ -185,7 +185,7 @@ Public Class LicenceTests
     <Fact>
     Public Sub LesNomsSurviventAUnRedemarrage()
         Executer(Sub()
-            Ariane()
+            FenetreAriane()
             Noms()
             Call New ArianeDivers().SerialSauve()
             Dim Relu = ArianeDivers.SerialCharge()
@@ -196,7 +196,7 @@ Public Class LicenceTests
     <Fact>
     Public Sub LEnregistrementEstRefuseEnEvaluation()
         Executer(Sub()
-            Dim F = Ariane()
+            Dim F = FenetreAriane()
             Assert.Contains(Msg(52), Messages(Sub() Appel(F, "EnregistrerToolStripButton_Click", F.EnregistrerToolStripButton, EventArgs.Empty)))
             Assert.Contains(Msg(52), Messages(Sub() Appel(F, "JpgTool_Click", F.JpgTool, EventArgs.Empty)))
             Assert.Contains("Erreur de test", Messages(Sub() Appel(F, "GestionErreur", New Exception("Erreur de test"), 0, 0, 0, 0)))
@@ -207,7 +207,7 @@ Public Class LicenceTests
     <Fact>
     Public Sub LaConfigurationSertAuDemarrageSuivant()
         Executer(Sub()
-            Dim F = Ariane()
+            Dim F = FenetreAriane()
             Appel(F, "ConfigurationToolStripMenuItem_Click", F.ConfigurationToolStripMenuItem, EventArgs.Empty)
             Dim C = Global.Ariane.My.MyProject.Forms.frmArianeConfiguration
             Assert.Equal(12, C.numEcartement.Maximum)
@@ -217,6 +217,7 @@ Public Class LicenceTests
             Try
                 Configuration = ArianeDivers.SerialCharge()
                 Assert.Equal(11, Configuration.Empilement)
+                ZTR(0).Demarre = 0
                 Dim Suivant As New frmAriane
                 Suivant.Show() : Attendre(200)
                 Assert.Equal(11, Suivant.numEmpilementBas.Value)
@@ -231,7 +232,7 @@ Public Class LicenceTests
     <Fact>
     Public Sub AProposMontreLeNomEtLaVersion()
         Executer(Sub()
-            Dim F = Ariane()
+            Dim F = FenetreAriane()
             Appel(F, "AProposDArianeToolStripMenuItem_Click", F.AProposDArianeToolStripMenuItem, EventArgs.Empty)
             Dim A = Global.Ariane.My.MyProject.Forms.frmArianeAPropos
             Assert.True(A.Visible)
@@ -244,7 +245,9 @@ Public Class LicenceTests
     <Fact>
     Public Sub QuitterFermeLaFenetreEtSonFil()
         Executer(Sub()
-            Ariane()
+            FenetreAriane()
+            ' A second window of the program, started as the first was (Demarre 0 until its Load ends).
+            ZTR(0).Demarre = 0
             Dim Autre As New frmAriane
             Autre.Show() : Attendre(200)
             Dim Controle = Fil()
