@@ -37,10 +37,13 @@ Partial Public Class frmAriane
                 End If
             End If
             InitialisationCadre()
+            ' Les trous sont posés pour le cadre de ce noeud.
+            If chkTrou.Checked Then ChkTrou_CheckedChanged(chkTrou, EventArgs.Empty)
             CreationImage()
             Retracage()
             BoucleEdition()
             If chkElargissement.Checked Then CalculElargissement()
+            If frmArianeOutils.Visible Then frmArianeOutils.ChangementDiamCyl()
         Catch ex As Exception
             GestionErreur(ex, 0, 0, 0, 0)
         End Try
@@ -474,9 +477,12 @@ Partial Public Class frmAriane
         If ZTR(0).Demarre = 0 AndAlso MyBitMap Is Nothing Then Exit Sub
         If FiguresChangees() Then TraitementNum() : Exit Sub
         If MyBitMap Is Nothing OrElse MyBitMap.Size <> TailleImage() Then CreationImage()
-        If (ZTR(0).ModifTrait <> 0 OrElse ZTR(0).Croisement <> 0) AndAlso ZTR(0).PresenceMatrice = 0 Then
+        If (ZTR(0).ModifTrait <> 0 OrElse ZTR(0).Croisement <> 0) AndAlso ZTR(0).PresenceMatrice = 0 AndAlso ZTC(0).CroiEtat IsNot Nothing Then
+            ' La liste suit les dessus et dessous quand un motif les a changés.
+            Dim Avant As String = String.Join(",", ZTC(0).CroiEtat)
             EtatsCroisements()
             AffichageEtats()
+            If String.Join(",", ZTC(0).CroiEtat) <> Avant Then BoucleEdition()
         End If
         ZTR(0).Croisement = 0
         TracageCadre()
@@ -518,6 +524,7 @@ Partial Public Class frmAriane
                 For i As Integer = 0 To .NbCroise - 1
                     Dim P As PointF = Ecran((.CroiX(i) - 1) / Gap2, .CroiY(i) / Gap2)
                     G.FillEllipse(If(Dessus(i, .CroiDP1(i)), Brushes.RoyalBlue, Brushes.Red), P.X - Rayon, P.Y - Rayon, 2 * Rayon, 2 * Rayon)
+                    G.DrawEllipse(Pens.Black, P.X - Rayon, P.Y - Rayon, 2 * Rayon, 2 * Rayon)
                 Next
             End If
             If ZTR(0).Mode = 1 OrElse ZTR(0).Affich <> 0 Then

@@ -371,6 +371,7 @@ Partial Public Class frmAriane
 
             ReDim ZTR(0).X(1) : ReDim ZTR(0).Y(1)
             ZTR(0).ModeCroisement = 1
+            Retracage()
 
         Else
             ZTR(0).ModeCroisement = 0 : ZTR(0).TypTrace = ZTR(0).SauvTypTrace : rad1.Checked = True
@@ -433,6 +434,24 @@ Partial Public Class frmAriane
 
     Private Sub CollerColonneToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
     Handles CollerColonneToolStripMenuItem.Click
+
+        ' Ce que la copie a noté (TypCopie, Origine) va sur le croisement cliqué (MemoX, MemoY) : sa colonne
+        ' (1), son rang (2), sa demi-passe paire (3) ou impaire (4), ou la zone de ses colonnes (5).
+        If ZTC(0).CroiEtat Is Nothing Then Exit Sub
+        Dim Etats() As Integer = CType(ZTC(0).CroiEtat.Clone(), Integer())
+        Select Case ZTR(0).TypCopie
+            Case 1 : CopieLigne(Etats, ZTR(0).Origine, ZTR(0).MemoX, False)
+            Case 2 : CopieLigne(Etats, ZTR(0).Origine, ZTR(0).MemoY, True)
+            Case 3, 4 : CopieDemiPasse(Etats, ZTR(0).Origine, DemiPasseMemo(ZTR(0).TypCopie - 3))
+            Case 5
+                ' La zone : les colonnes d'un empilement de ganses (2 x anse), depuis la colonne notée.
+                For k As Integer = 0 To 2 * Math.Max(ZTC(0).Anse, 1) - 1
+                    CopieLigne(Etats, Modulo(ZTR(0).Origine + k, ZTC(0).Circonference), Modulo(ZTR(0).MemoX + k, ZTC(0).Circonference), False)
+                Next
+        End Select
+        ZTR(0).PresenceMatrice = 1
+        SuiteCroisements()
+
     End Sub
 
     Private Sub CopierRangToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
@@ -441,12 +460,15 @@ Partial Public Class frmAriane
 
         Select Case sender.tag
             Case 1
-                ' Tag 1 copies a column and tag 2 a row. Other tags keep the previous Origine.
+                ' Tag 1 copies a column, tag 2 a row, tags 3 and 4 the even or odd half-pass through the
+                ' crossing, tag 5 the zone of columns from this one.
                 ZTR(0).Origine = ZTR(0).MemoX
             Case 2
                 ZTR(0).Origine = ZTR(0).MemoY
-            Case 3
-
+            Case 3, 4
+                ZTR(0).Origine = DemiPasseMemo(CInt(sender.tag) - 3)
+            Case 5
+                ZTR(0).Origine = ZTR(0).MemoX
         End Select
 
         ZTR(0).TypCopie = sender.tag

@@ -151,7 +151,10 @@ Partial Public Class frmAriane
         ' Xor 1 toggles Affich between 0 and 1.
         ZTR(0).Affich = ZTR(0).Affich Xor 1
         ZTR(0).Croisement = 1
-        TraitementNum()
+        ' Seul l'affichage change : les croisements retouchés à la main restent.
+        Retracage()
+        AffichageEtats()
+        BoucleEdition()
     End Sub
 #End Region
 #Region "Aide"
@@ -365,6 +368,7 @@ Partial Public Class frmAriane
         Outils.Enabled = True
         If ZTR(0).Mode = 1 Then ZTR(0).DPEnCours = 1
         Retracage()
+        If ZTR(0).Mode = 1 Then AffichageDP(1)
     End Sub
 
     Private Sub RadType1_Click(sender As Object, e As EventArgs) Handles radType1.Click, radType2.Click, radType3.Click
@@ -412,6 +416,13 @@ Partial Public Class frmAriane
     End Sub
 
     Private Sub Timer4_Tick(sender As Object, e As EventArgs) Handles Timer4.Tick
+        ' Tant que la liste remplace le dessin, elle suit le noeud ; la barre d'outils montre la première
+        ' demi-passe pas encore cochée (on coche celles qui sont faites en nouant).
+        If ZTR(0).Mode = 2 OrElse Not lstResultat.Visible Then Exit Sub
+        If lstResultat.Items.Count <> ZTC(0).NbDP Then BoucleEdition()
+        For Each Ligne As ListViewItem In lstResultat.Items
+            If Not Ligne.Checked Then AffichageDP(Ligne.Index + 1) : Exit For
+        Next
     End Sub
 #End Region
 #Region "Barre d'outils"
@@ -480,6 +491,11 @@ Partial Public Class frmAriane
     End Sub
 
     Private Sub TooltxtDPEnCours_Validated(sender As Object, e As EventArgs) Handles TooltxtDPEnCours.Validated
+        ' Pas à pas : le dessin va jusqu'à la demi-passe tapée.
+        If ZTR(0).Mode <> 1 OrElse ZTC(0).NbDP = 0 Then Exit Sub
+        ZTR(0).DPEnCours = CInt(Math.Min(Math.Max(Val(TooltxtDPEnCours.Text), 1), ZTC(0).NbDP))
+        AffichageDP(ZTR(0).DPEnCours)
+        Retracage()
     End Sub
 #End Region
 #Region "Croisement, épaisseur et angle de la grille"

@@ -1611,7 +1611,7 @@ Partial Class frmAriane
         Me.lstResultat.ForeColor = System.Drawing.Color.Maroon
         Me.lstResultat.FullRowSelect = True
         Me.lstResultat.GridLines = True
-        Me.lstResultat.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.Nonclickable
+        Me.lstResultat.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.Clickable
         Me.lstResultat.HideSelection = False
         Me.lstResultat.Name = "lstResultat"
         Me.lstResultat.ShowGroups = False

@@ -217,9 +217,13 @@ Partial Public Class frmAriane
             Dim Proprietaire As NumericUpDown = Compteur
             For Each Partie As Control In Compteur.Controls
                 If Partie.GetType().Name = "UpDownSpinner" Then
-                    AddHandler Partie.MouseUp, Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Proprietaire, {EventArgs.Empty})
+                    AddHandler Partie.Click, Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Proprietaire, {EventArgs.Empty})
                 End If
             Next
+        Next
+        ' Sous Mono, les zones de texte de la barre d'outils (pas à pas) prennent une largeur nulle.
+        For Each Zone As ToolStripTextBox In {TooltxtDPEnCours, TooltxtPinDep, TooltxtPinArr}
+            Zone.TextBox.MinimumSize = New Size(40, 0)
         Next
         GestionGrille(Configuration.Grille)
     End Sub
