@@ -221,6 +221,10 @@ Partial Public Class frmAriane
                 End If
             Next
         Next
+        ' Sous Mono, les zones de texte de la barre d'outils (pas à pas) prennent une largeur nulle.
+        For Each Zone As ToolStripTextBox In {TooltxtDPEnCours, TooltxtPinDep, TooltxtPinArr}
+            Zone.TextBox.MinimumSize = New Size(40, 0)
+        Next
         GestionGrille(Configuration.Grille)
     End Sub
 End Class
