@@ -313,7 +313,8 @@ Partial Public Class frmAriane
                     Case 220
                         If .Sens = 0 AndAlso ZTR(0).DemiParcours = 0 Then
                             ' Un nouveau brin part de cette pin, dans sa couleur.
-                            .Strand += 1
+                            ' Strand vaut -1 quand btnPinOuvrir n'a trouvé aucun départ.
+                            .Strand = Math.Max(.Strand, 0) + 1
                             ReDim Preserve ZTR(0).PoseMemoDepart(1, .Strand - 1)
                             ZTR(0).PoseMemoDepart(0, .Strand - 1) = X : ZTR(0).PoseMemoDepart(1, .Strand - 1) = Y
                             ' Son numéro suit celui du dernier brin de la route (un tableau ouvert a déjà les siens).
@@ -430,6 +431,26 @@ Partial Public Class frmAriane
             .DPRoute = Debuts.ToArray() : .NbDP = Debuts.Count : .NbBrin = Brins.Count
             ZTR(0).DPEnCours = .NbDP
         End With
+    End Sub
+
+    ''' <summary>Un tableau à pins ouvert (btnPinOuvrir) : sa taille dans les compteurs, ses seules pins dans
+    ''' le cadre (sans les sommets et les croisements du noeud calculé au chargement), son tracé redessiné ;
+    ''' un clic y commence un nouveau brin.</summary>
+    Private Sub OuverturePins()
+        With ZTC(0)
+            numPinLargeur.Value = .Circonference : numPinHauteur.Value = .Hauteur
+            For X As Integer = 0 To .Cadre.GetUpperBound(0)
+                For Y As Integer = 0 To .Cadre.GetUpperBound(1)
+                    If .Cadre(X, Y) <> 205 AndAlso .Cadre(X, Y) <> 230 AndAlso .Cadre(X, Y) <> 220 Then .Cadre(X, Y) = 0
+                Next
+            Next
+            .NumHP = .RouteX.Length : .Sens = 0 : ZTR(0).DemiParcours = 0
+            ZTR(0).Couleur = Couleur(.Pass Mod Couleur.Length)
+        End With
+        BrinsPins()
+        btnChgtSens.Visible = False
+        CreationImage()
+        PoseManuellePin(0, 0, 1, 205)
     End Sub
 #End Region
 
