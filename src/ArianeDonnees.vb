@@ -122,6 +122,11 @@ Public Module ArianeDonnees
     Public Structure Informations
         Public FichierCourt As String
         Public FichierLong As String
+        ' Informations du fichier (frmArianeSaisieInfoARI, frmArianeAffichage)
+        Public Titre As String
+        Public Auteur As String
+        Public DateNoeud As String
+        Public Commentaire As String
     End Structure
 
     ''' <summary>Les trous du support.</summary>

@@ -76,23 +76,308 @@ Partial Public Class frmAriane
         Return DialogResult.Cancel
     End Function
 
+    ''' <summary>Ouvre le fichier .Ari choisi dans ArianeOuvrir ; vrai quand son noeud est chargé.</summary>
     Private Function OuvertureFichierAriV3() As Boolean
-        Return False
+        ArianeOuvrir.InitialDirectory = Configuration.RepertoireTravail : ArianeOuvrir.FileName = ""
+        ArianeOuvrir.DefaultExt = "Ari" : ArianeOuvrir.Filter = "Ari|*.Ari"
+        If ArianeOuvrir.ShowDialog() <> DialogResult.OK Then Return False
+        ' Le fichier en cours reste le même quand le nouveau ne se lit pas.
+        Dim Ancien As Informations = ZTI(0)
+        ReDim ZTI(0)
+        ZTI(0).FichierLong = ArianeOuvrir.FileName
+        ZTI(0).FichierCourt = New FileInfo(ZTI(0).FichierLong).Name
+        If Not ChargementFichierARIV3(ZTI(0).FichierCourt) Then
+            ZTI(0) = Ancien
+            Return False
+        End If
+        lblFichierAri.Text = ZTI(0).FichierCourt
+        Return True
     End Function
 
+    ''' <summary>Charge le noeud du fichier .Ari ZTI(0).FichierLong ; Nom, son nom court, sert au message.</summary>
     Private Function ChargementFichierARIV3(ByVal Nom As String) As Boolean
-        Return False
+        Return ChargementNoeud(Nom)
     End Function
 
+    ''' <summary>Écrit le noeud en cours dans ZTI(0).FichierLong, lignes "Clé=Valeur" : son type, ses figures,
+    ''' la grille et la taille des croisements, les motifs des croisements et leurs états quand la matrice a
+    ''' été posée à la main, le noeud libre (routes, cadre et pins), les informations et l'image (JPEG).</summary>
     Private Sub SauvegardeARIV3()
+        Try
+            Dim Capture As Bitmap = Nothing
+            Photo(Capture)
+            ZTR(0).ImageJpg = Capture
+            Dim Jpeg As New MemoryStream
+            Capture.Save(Jpeg, Imaging.ImageFormat.Jpeg)
+            Dim T As New System.Text.StringBuilder
+            T.AppendLine("Ariane=V3")
+            T.AppendLine("Type=" & ZTR(0).TypNoeud)
+            T.AppendLine("Ganses=" & CInt(numEmpilementBas.Value))
+            T.AppendLine("Anse=" & CInt(numAnseBas.Value))
+            T.AppendLine("Passes=" & CInt(numLargeur.Value))
+            T.AppendLine("EmpilementHaut=" & CInt(numEmpilementHaut.Value))
+            T.AppendLine("X=" & CInt(numX.Value))
+            T.AppendLine("Grille=" & CInt(ZTR(0).TypGrille))
+            T.AppendLine("Croise=" & trackCroise.Value)
+            T.AppendLine("CodeColonne=" & ZTR(0).MatriceCodeColonne)
+            T.AppendLine("CodeRang=" & ZTR(0).MatriceCodeRang)
+            T.AppendLine("PremiereLigne=" & ZTR(0).PremiereLigne)
+            If ZTR(0).PresenceMatrice = 1 Then T.AppendLine("Matrice=" & Joint(ZTC(0).CroiEtat))
+            If ZTR(0).TypNoeud = 3 Then
+                With ZTC(0)
+                    T.AppendLine("Circonference=" & .Circonference)
+                    T.AppendLine("Hauteur=" & .Hauteur)
+                    T.AppendLine("DimensionX=" & .DimensionX)
+                    T.AppendLine("DimensionY=" & .DimensionY)
+                    T.AppendLine("Bas=" & .Bas)
+                    T.AppendLine("NbPasses=" & .Passes)
+                    T.AppendLine("NbGanses=" & .NbBight)
+                    T.AppendLine("RouteX=" & Joint(.RouteX))
+                    T.AppendLine("RouteY=" & Joint(.RouteY))
+                    T.AppendLine("RouteBrin=" & Joint(.RouteBrin))
+                    ' Les pins et les départs des brins du tableau à pins : colonne, ligne et code de chacun.
+                    Dim Pins As New List(Of Integer)
+                    If .Cadre IsNot Nothing Then
+                        For X As Integer = 0 To .Cadre.GetUpperBound(0)
+                            For Y As Integer = 0 To .Cadre.GetUpperBound(1)
+                                If .Cadre(X, Y) = 205 OrElse .Cadre(X, Y) = 230 OrElse .Cadre(X, Y) = 220 Then Pins.AddRange({X, Y, .Cadre(X, Y)})
+                            Next
+                        Next
+                    End If
+                    T.AppendLine("Pins=" & Joint(Pins.ToArray()))
+                End With
+            End If
+            T.AppendLine("Titre=" & Echappe(ZTI(0).Titre))
+            T.AppendLine("Auteur=" & Echappe(ZTI(0).Auteur))
+            T.AppendLine("Date=" & Echappe(ZTI(0).DateNoeud))
+            T.AppendLine("Commentaire=" & Echappe(ZTI(0).Commentaire))
+            T.AppendLine("Image=" & Convert.ToBase64String(Jpeg.ToArray()))
+            File.WriteAllText(ZTI(0).FichierLong, T.ToString())
+        Catch ex As Exception
+            GestionErreur(ex, 0, 0, 0, 0)
+        End Try
     End Sub
 
+    ''' <summary>Charge un noeud de démonstration (.Ari5) ou le fichier donné au démarrage : ZTI(0).FichierLong.
+    ''' ZTR(0).TypGrille et ZTR(0).Croise sont alors ceux du fichier.</summary>
     Private Function ChargementFichierARIV5(ByVal Nom As String) As Boolean
-        Return False
+        Return ChargementNoeud(Nom)
     End Function
 
+    ''' <summary>Le sous-menu Démo : un élément par fichier .Ari5 à côté du programme.</summary>
     Private Sub CréationItemMenu()
+        DemoToolStripMenuItem.DropDownItems.Clear()
+        Dim Fichiers() As String = Directory.GetFiles(Application.StartupPath, "*.Ari5")
+        Array.Sort(Fichiers, StringComparer.CurrentCultureIgnoreCase)
+        For Each Fichier As String In Fichiers
+            Dim Item As New ToolStripMenuItem(Path.GetFileNameWithoutExtension(Fichier)) With {.Tag = Fichier}
+            AddHandler Item.Click, AddressOf DemoItem_Click
+            DemoToolStripMenuItem.DropDownItems.Add(Item)
+        Next
     End Sub
+
+    ''' <summary>Un noeud du sous-menu Démo, ouvert comme ceux du menu Noeuds (CodageRangToolStripMenuItem_Click).</summary>
+    Private Sub DemoItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        rad1.Checked = True
+        frmArianeCouleur.Visible = False
+        ZTR(0).Mode = 0
+        ReDim ZTI(0)
+        ZTI(0).FichierLong = sender.Tag
+        Dim InfoFichier As New FileInfo(ZTI(0).FichierLong)
+        ZTI(0).FichierCourt = Path.GetFileNameWithoutExtension(InfoFichier.Name)
+        lblFichierAri.Text = ZTI(0).FichierCourt
+        If ChargementFichierARIV5(InfoFichier.Name) Then frmArianeAffichage.Show()
+    End Sub
+
+    ''' <summary>Lit le fichier de noeud ZTI(0).FichierLong (.Ari ou .Ari5), pose ses figures dans les compteurs
+    ''' (ou son noeud libre dans ZTC(0)), le dessine et remplit les informations de ZTI(0) et l'image du noeud.
+    ''' Faux, avec un message, quand le fichier manque ou ne se lit pas ; le noeud en cours reste alors.</summary>
+    Private Function ChargementNoeud(ByVal Nom As String) As Boolean
+        If Not File.Exists(ZTI(0).FichierLong) Then
+            MsgBox("Le fichier " & Nom & " est introuvable.", MsgBoxStyle.Exclamation, "Ariane")
+            Return False
+        End If
+        Dim Cles As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+        Dim Compteurs() As NumericUpDown = {numEmpilementBas, numAnseBas, numLargeur, numEmpilementHaut, numX, numCroiseColonne, numCroiseRang}
+        Dim Noms() As String = {"Ganses", "Anse", "Passes", "EmpilementHaut", "X", "CodeColonne", "CodeRang"}
+        Dim Valeurs(Noms.Length - 1) As Integer
+        Dim Type, Grille, Croise, PremiereLigne, C, H, DX, DY As Integer
+        Dim Etats() As Integer, RX() As Integer = Nothing, RY() As Integer = Nothing, RB() As Integer = Nothing, Pins() As Integer = {}
+        Dim Image As Bitmap = Nothing
+        Try
+            For Each Ligne As String In File.ReadAllLines(ZTI(0).FichierLong)
+                Dim i As Integer = Ligne.IndexOf("="c)
+                If i > 0 Then Cles(Ligne.Substring(0, i).Trim()) = Ligne.Substring(i + 1).Trim()
+            Next
+            If Not Cles.ContainsKey("Ariane") Then Throw New InvalidDataException()
+            Type = Integer.Parse(Cles("Type")) : Grille = Integer.Parse(Cles("Grille"))
+            Croise = Integer.Parse(Cles("Croise")) : PremiereLigne = Integer.Parse(Cles("PremiereLigne"))
+            For k As Integer = 0 To Noms.Length - 1
+                Valeurs(k) = Integer.Parse(Cles(Noms(k)))
+                If Valeurs(k) < Compteurs(k).Minimum OrElse Valeurs(k) > Compteurs(k).Maximum Then Throw New InvalidDataException()
+            Next
+            If Type < 1 OrElse Type > 3 OrElse Grille < trackGrille.Minimum OrElse Grille > trackGrille.Maximum _
+                OrElse Croise < trackCroise.Minimum OrElse Croise > trackCroise.Maximum _
+                OrElse (Type = 2 AndAlso (Valeurs(0) * Valeurs(1)) Mod Valeurs(3) <> 0) Then Throw New InvalidDataException()
+            Etats = Liste(Cles, "Matrice")
+            If Etats IsNot Nothing AndAlso Etats.Any(Function(Etat) Etat < 1 OrElse Etat > 2) Then Throw New InvalidDataException()
+            If Type = 3 Then
+                C = Integer.Parse(Cles("Circonference")) : H = Integer.Parse(Cles("Hauteur"))
+                DX = Math.Max(Integer.Parse(Cles("DimensionX")), C * Gap2 + 1) : DY = Math.Max(Integer.Parse(Cles("DimensionY")), H * Gap2 + 1)
+                RX = Liste(Cles, "RouteX") : RY = Liste(Cles, "RouteY") : RB = Liste(Cles, "RouteBrin") : Pins = Liste(Cles, "Pins")
+                If C < 1 OrElse H < 1 OrElse RX.Length < 2 OrElse RY.Length <> RX.Length OrElse RB.Length <> RX.Length _
+                    OrElse RY.Any(Function(Y) Y < 0 OrElse Y >= DY) OrElse Pins.Length Mod 3 <> 0 Then Throw New InvalidDataException()
+                For i As Integer = 0 To Pins.Length - 1 Step 3
+                    If Pins(i) < 0 OrElse Pins(i) >= DX OrElse Pins(i + 1) < 0 OrElse Pins(i + 1) >= DY Then Throw New InvalidDataException()
+                Next
+            End If
+            If Cles.ContainsKey("Image") Then
+                Using Flux As New MemoryStream(Convert.FromBase64String(Cles("Image"))), Lue As New Bitmap(Flux)
+                    Image = New Bitmap(Lue)
+                End Using
+            End If
+        Catch ex As Exception
+            MsgBox("Le fichier " & Nom & " ne peut pas être lu : ce n'est pas un fichier de noeud d'Ariane, ou il est abîmé.", MsgBoxStyle.Exclamation, "Ariane")
+            Return False
+        End Try
+
+        ' Compteurs, type et drapeaux posés sans leurs gestionnaires : un seul calcul, celui de TraitementNum.
+        ZTR(0).TypNoeud = Type
+        radType1.Checked = (Type = 1) : radType2.Checked = (Type = 2) : radType3.Checked = (Type = 3)
+        Panel4.Visible = (Type <> 3) : Panel2.Visible = (Type = 2)
+        For k As Integer = 0 To Noms.Length - 1
+            Compteurs(k).Value = Valeurs(k)
+        Next
+        ZTR(0).MatriceCodeColonne = Valeurs(5) : ZTR(0).MatriceCodeRang = Valeurs(6) : ZTR(0).PremiereLigne = PremiereLigne
+        ZTR(0).PresenceMatrice = If(Etats Is Nothing, 0, 1)
+        ZTR(0).TypGrille = Grille : ZTR(0).Tangente = Math.Tan(Grille * Math.PI / 180)
+        ZTR(0).Croise = Croise : trackCroise.Value = Croise
+        If Type = 3 Then
+            ' Le noeud libre : ses routes, d'où ses demi-passes (deux points qui se suivent sur un même brin).
+            ReDim ZTC(0)
+            With ZTC(0)
+                .Circonference = C : .Hauteur = H : .DimensionX = Integer.Parse(Cles("DimensionX")) : .DimensionY = Integer.Parse(Cles("DimensionY"))
+                .Bas = Integer.Parse(Cles("Bas")) : .Passes = Integer.Parse(Cles("NbPasses")) : .NbBight = Integer.Parse(Cles("NbGanses"))
+                .RouteX = RX : .RouteY = RY : .RouteBrin = RB : .NbBrin = RB.Max() + 1
+                Dim Debuts As New List(Of Integer)
+                For i As Integer = 0 To RB.Length - 2
+                    If RB(i + 1) = RB(i) Then Debuts.Add(i)
+                Next
+                .DPRoute = Debuts.ToArray() : .NbDP = Debuts.Count
+                ReDim .Cadre(DX - 1, DY - 1)
+            End With
+        End If
+        TraitementNum()
+        ' Des figures refusées par LectureFigures, qui a dit pourquoi : le noeud dessiné reste l'ancien.
+        If FiguresChangees() Then Return False
+        If Etats IsNot Nothing Then
+            If Etats.Length <> ZTC(0).NbCroise Then
+                MsgBox("Le fichier " & Nom & " ne peut pas être lu : sa matrice ne donne pas les " & ZTC(0).NbCroise & " croisements du noeud.", MsgBoxStyle.Exclamation, "Ariane")
+                Return False
+            End If
+            ZTC(0).CroiEtat = Etats
+        End If
+        ' Les pins et les départs du tableau à pins, là où InitialisationCadre a marqué le noeud.
+        For i As Integer = 0 To Pins.Length - 1 Step 3
+            ZTC(0).Cadre(Pins(i), Pins(i + 1)) = Pins(i + 2)
+        Next
+        ' La grille du fichier dans ses contrôles, et le noeud redessiné avec ses croisements.
+        GestionGrille(Grille)
+        AffichageEtats()
+        BoucleEdition()
+        ZTI(0).Titre = Texte(Cles, "Titre") : ZTI(0).Auteur = Texte(Cles, "Auteur")
+        ZTI(0).DateNoeud = Texte(Cles, "Date") : ZTI(0).Commentaire = Texte(Cles, "Commentaire")
+        If Image Is Nothing Then Photo(Image)
+        ZTR(0).ImageJpg = Image
+        ZTR(0).Fichier = 1
+        If ZTR(0).InfoVisible <> 0 Then frmArianeAffichage.AffichageInfo()
+        Return True
+    End Function
+
+    ''' <summary>Les entiers d'une clé du fichier, séparés par des espaces ; Nothing quand la clé manque.</summary>
+    Private Shared Function Liste(ByVal Cles As Dictionary(Of String, String), ByVal Cle As String) As Integer()
+        If Not Cles.ContainsKey(Cle) Then Return Nothing
+        Return Cles(Cle).Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries).Select(Function(Mot) Integer.Parse(Mot)).ToArray()
+    End Function
+
+    Private Shared Function Joint(ByVal Valeurs() As Integer) As String
+        Return If(Valeurs Is Nothing, "", String.Join(" ", Valeurs))
+    End Function
+
+    ''' <summary>Un texte d'information sur une seule ligne du fichier : \\ pour \ et \n pour un retour à la ligne.</summary>
+    Private Shared Function Echappe(ByVal Valeur As String) As String
+        Return (Valeur & "").Replace("\", "\\").Replace(vbCrLf, "\n").Replace(vbLf, "\n").Replace(vbCr, "\n")
+    End Function
+
+    Private Shared Function Texte(ByVal Cles As Dictionary(Of String, String), ByVal Cle As String) As String
+        If Not Cles.ContainsKey(Cle) Then Return ""
+        Return System.Text.RegularExpressions.Regex.Replace(Cles(Cle), "\\(.)", Function(M) If(M.Groups(1).Value = "n", vbCrLf, M.Groups(1).Value))
+    End Function
+
+    ''' <summary>Pour frmArianeSaisieInfoARI : écrit le fichier en cours.</summary>
+    Friend Sub SauvegardeFichier()
+        SauvegardeARIV3()
+    End Sub
+
+    ''' <summary>Pour frmArianeSaisieInfoARI : une copie du dessin en cours, l'image que le fichier gardera.</summary>
+    Friend Function ImageNoeud() As Image
+        Dim Capture As Bitmap = Nothing
+        Photo(Capture)
+        Return Capture
+    End Function
+
+    ''' <summary>Ouvre un document du dossier Documents du programme par le bureau (par xdg-open sous Linux :
+    ''' Mono n'y passe pas les documents au bureau).</summary>
+    Private Sub OuvertureDocument(ByVal Nom As String)
+        Dim Chemin As String = Path.Combine(Application.StartupPath, "Documents", Nom)
+        Try
+            If Environment.OSVersion.Platform = PlatformID.Unix Then
+                Process.Start("xdg-open", """" & Chemin & """")
+            Else
+                Process.Start(Chemin)
+            End If
+        Catch ex As Exception
+            GestionErreur(ex, 0, 0, 0, 0)
+        End Try
+    End Sub
+
+    ''' <summary>Un PDF d'une page A4, écrit ici : le nom en Helvetica et, dessous, l'image en JPEG (DCTDecode)
+    ''' réduite aux marges de la page.</summary>
+    Private Function PagePdf(ByVal Image As Bitmap, ByVal Nom As String) As Byte()
+        Dim Jpeg As New MemoryStream
+        Image.Save(Jpeg, Imaging.ImageFormat.Jpeg)
+        Dim Echelle As Double = Math.Min(1, Math.Min(495 / Image.Width, 700 / Image.Height))
+        Dim L As Integer = CInt(Image.Width * Echelle), H As Integer = CInt(Image.Height * Echelle)
+        ' Latin-1 : les lettres accentuées y ont les codes du WinAnsiEncoding de la police.
+        Dim Latin1 As System.Text.Encoding = System.Text.Encoding.GetEncoding(28591)
+        Dim Contenu() As Byte = Latin1.GetBytes("BT /F1 16 Tf 50 792 Td (" & Nom.Replace("\", "\\").Replace("(", "\(").Replace(")", "\)") & ") Tj ET" & vbLf &
+                                                 "q " & L & " 0 0 " & H & " 50 " & (772 - H) & " cm /Im1 Do Q" & vbLf)
+        Dim Objets As Byte()() = {
+            Latin1.GetBytes("<< /Type /Catalog /Pages 2 0 R >>"),
+            Latin1.GetBytes("<< /Type /Pages /Kids [3 0 R] /Count 1 >>"),
+            Latin1.GetBytes("<< /Type /Page /Parent 2 0 R /MediaBox [0 0 595 842] /Resources << /Font << /F1 5 0 R >> /XObject << /Im1 6 0 R >> >> /Contents 4 0 R >>"),
+            Latin1.GetBytes("<< /Length " & Contenu.Length & " >>" & vbLf & "stream" & vbLf).Concat(Contenu).Concat(Latin1.GetBytes("endstream")).ToArray(),
+            Latin1.GetBytes("<< /Type /Font /Subtype /Type1 /BaseFont /" & My.Resources.Helvetica & " /Encoding /WinAnsiEncoding >>"),
+            Latin1.GetBytes("<< /Type /XObject /Subtype /Image /Width " & Image.Width & " /Height " & Image.Height & " /ColorSpace /DeviceRGB /BitsPerComponent 8 /Filter /DCTDecode /Length " & Jpeg.Length & " >>" & vbLf & "stream" & vbLf).Concat(Jpeg.ToArray()).Concat(Latin1.GetBytes(vbLf & "endstream")).ToArray()}
+        Dim Pdf As New MemoryStream
+        Dim Ecrire = Sub(Octets() As Byte) Pdf.Write(Octets, 0, Octets.Length)
+        Ecrire(Latin1.GetBytes("%PDF-1.4" & vbLf))
+        Dim Positions As New List(Of Long)
+        For i As Integer = 0 To Objets.Length - 1
+            Positions.Add(Pdf.Position)
+            Ecrire(Latin1.GetBytes((i + 1) & " 0 obj" & vbLf))
+            Ecrire(Objets(i))
+            Ecrire(Latin1.GetBytes(vbLf & "endobj" & vbLf))
+        Next
+        Dim Xref As Long = Pdf.Position
+        Dim Table As New System.Text.StringBuilder("xref" & vbLf & "0 " & (Objets.Length + 1) & vbLf & "0000000000 65535 f " & vbLf)
+        For Each Position As Long In Positions
+            Table.Append(Position.ToString("0000000000") & " 00000 n " & vbLf)
+        Next
+        Table.Append("trailer" & vbLf & "<< /Size " & (Objets.Length + 1) & " /Root 1 0 R >>" & vbLf & "startxref" & vbLf & Xref & vbLf & "%%EOF" & vbLf)
+        Ecrire(Latin1.GetBytes(Table.ToString()))
+        Return Pdf.ToArray()
+    End Function
 #End Region
 
 End Class

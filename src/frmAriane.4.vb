@@ -325,6 +325,24 @@ Partial Public Class frmAriane
 
     Private Sub ChargementMatriceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
     Handles ChargementMatriceToolStripMenuItem.Click
+
+        ' La matrice de txtMatrice : l'état de chaque croisement, dans leur ordre (1 : la demi-passe qui
+        ' monte vers la droite passe dessus, 2 : l'autre), séparés par des blancs ; gardée comme posée à la main.
+        Dim Etats As New List(Of Integer)
+        For Each Mot As String In txtMatrice.Text.Split(New Char() {" "c, ControlChars.Tab, ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
+            If Mot <> "1" And Mot <> "2" Then Etats.Clear() : Exit For
+            Etats.Add(CInt(Mot))
+        Next
+        If ZTC(0).CroiEtat Is Nothing OrElse Etats.Count <> ZTC(0).NbCroise Then
+            MsgBox("La matrice doit donner l'état (1 ou 2) de chacun des " & ZTC(0).NbCroise & " croisements du noeud.", MsgBoxStyle.Exclamation, "Ariane")
+            Exit Sub
+        End If
+        ZTC(0).CroiEtat = Etats.ToArray()
+        ZTR(0).PresenceMatrice = 1
+        Retracage()
+        AffichageEtats()
+        BoucleEdition()
+
     End Sub
 
     Private Sub ChkDessin_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) _

@@ -156,6 +156,9 @@ Partial Public Class frmAriane
 #End Region
 #Region "Aide"
     Private Sub ManuelUtilisateurToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ManuelUtilisateurToolStripMenuItem.Click, ManuelUtilisateurV1ToolStripMenuItem.Click, ManuelUtilisateurV2ToolStripMenuItem.Click, ManuelUtilisateurLicenceToolStripMenuItem.Click, TutorielArianeToolStripMenuItem.Click, InformationToolStripMenuItem.Click
+        ' Le Tag de chaque élément de l'aide choisit son document.
+        Dim Documents() As String = {"", "Manuel utilisateur.html", "Manuel utilisateur V2.html", "Manuel utilisateur V1.html", "Licence.html", "Tutoriel.html", "Information.html"}
+        OuvertureDocument(Documents(CInt(sender.Tag)))
     End Sub
 #End Region
 #Region "Zoom"
@@ -386,6 +389,8 @@ Partial Public Class frmAriane
 #End Region
 #Region "Documents Schaake"
     Private Sub SchaakeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SchaakeToolStripMenuItem.Click, SchaakeGrillesEtSolutionsToolStripMenuItem.Click
+        ' Tag 1 : les noeuds de Schaake ; tag 2 : ses grilles et leurs solutions.
+        OuvertureDocument(If(CInt(sender.Tag) = 2, "Schaake grilles et solutions.html", "Schaake.html"))
     End Sub
 #End Region
 #Region "Séparateurs"
@@ -449,6 +454,26 @@ Partial Public Class frmAriane
     End Sub
 
     Private Sub ToolStripPdf_Click(sender As Object, e As EventArgs) Handles ToolStripPdf.Click
+        ' Une page : le nom du noeud et son image ; refusé en version d'évaluation, comme le JPEG.
+        If ZTR(0).Reponse = 0 Then
+            MsgBox(MessageRessource.GetString("Message52"), MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        Try
+            ArianeSauve.InitialDirectory = Configuration.RepertoireTravail
+            ArianeSauve.FileName = ""
+            ArianeSauve.DefaultExt = "pdf"
+            ArianeSauve.Filter = "Pdf|*.pdf"
+            ArianeSauve.OverwritePrompt = True
+            If ArianeSauve.ShowDialog() = DialogResult.OK Then
+                Dim Capture As Bitmap = Nothing
+                Photo(Capture)
+                Dim Nom As String = If(lblFichierAri.Text <> "", lblFichierAri.Text, "Noeud " & ZTC(0).Passes & "L" & ZTC(0).NbBight & "B")
+                File.WriteAllBytes(ArianeSauve.FileName, PagePdf(Capture, Nom))
+            End If
+        Catch ex As Exception
+            GestionErreur(ex, 0, 0, 0, 0)
+        End Try
     End Sub
 
     Private Sub ToolStripPins_Click(sender As Object, e As EventArgs) Handles ToolStripPins.Click
@@ -500,6 +525,7 @@ Partial Public Class frmAriane
 #End Region
 #Region "Onglet Info"
     Private Sub WebToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles WebToolStripMenuItem.Click
+        OuvertureDocument("Ariane.html")
     End Sub
 #End Region
 End Class

@@ -55,6 +55,8 @@ Friend Module Fenetre
             Dim App As New Ariane.My.MyApplication
             GetType(Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase).GetMethod("OnCreateMainForm", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(App, Nothing)
             Principale = Global.Ariane.My.MyProject.Forms.frmAriane
+            ' Started without arguments, as a user starts it: the runner's own arguments are no knot file.
+            GetType(Microsoft.VisualBasic.ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(Global.Ariane.My.MyProject.Application, New ObjectModel.ReadOnlyCollection(Of String)(New List(Of String)))
             Principale.Show()
             Attendre(200)
             Depart("Titre") = Principale.Text
