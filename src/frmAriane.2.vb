@@ -401,11 +401,11 @@ Partial Public Class frmAriane
     End Sub
 
     ''' <summary>Un PDF d'une page A4, écrit ici : le nom en Helvetica et, dessous, l'image en JPEG (DCTDecode)
-    ''' réduite aux marges de la page.</summary>
+    ''' à la largeur de la page dans ses marges.</summary>
     Private Function PagePdf(ByVal Image As Bitmap, ByVal Nom As String) As Byte()
         Dim Jpeg As New MemoryStream
         Image.Save(Jpeg, Imaging.ImageFormat.Jpeg)
-        Dim Echelle As Double = Math.Min(1, Math.Min(495 / Image.Width, 700 / Image.Height))
+        Dim Echelle As Double = Math.Min(495 / Image.Width, 700 / Image.Height)
         Dim L As Integer = CInt(Image.Width * Echelle), H As Integer = CInt(Image.Height * Echelle)
         ' Latin-1 : les lettres accentuées y ont les codes du WinAnsiEncoding de la police.
         Dim Latin1 As System.Text.Encoding = System.Text.Encoding.GetEncoding(28591)

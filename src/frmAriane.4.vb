@@ -440,7 +440,7 @@ Partial Public Class frmAriane
             Try
                 frmArianeAffichage.Show()
                 GestionGrille(CInt(ZTR(0).TypGrille))
-                trackCroise.Value = ZTR(0).Croise : trackEpaisseur.Value = ZTR(0).Croise
+                trackCroise.Value = ZTR(0).Croise
 
             Catch ex As Exception
 

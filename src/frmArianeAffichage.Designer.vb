@@ -39,6 +39,7 @@ Partial Class frmArianeAffichage
         Me.txtInfo.Name = "txtInfo"
         Me.txtInfo.ReadOnly = True
         Me.txtInfo.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.txtInfo.TabStop = False
         Me.txtInfo.Size = New System.Drawing.Size(360, 110)
         '
         'frmArianeAffichage
@@ -48,6 +49,7 @@ Partial Class frmArianeAffichage
         Me.Controls.Add(Me.txtInfo)
         Me.Name = "frmArianeAffichage"
         Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Information"
         CType(Me.pcbImageNoeud, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)

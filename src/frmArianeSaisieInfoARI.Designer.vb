@@ -100,7 +100,7 @@ Partial Class frmArianeSaisieInfoARI
         Me.MinimizeBox = False
         Me.Name = "frmArianeSaisieInfoARI"
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Information"
         CType(Me.pcbImageJpg, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
