@@ -283,7 +283,7 @@ Partial Public Class frmAriane
             If Type = 3 Then
                 C = Integer.Parse(Cles("Circonference")) : H = Integer.Parse(Cles("Hauteur"))
                 DX = Math.Max(Integer.Parse(Cles("DimensionX")), C * Gap2 + 1) : DY = Math.Max(Integer.Parse(Cles("DimensionY")), H * Gap2 + 1)
-                RX = Liste(Cles, "RouteX") : RY = Liste(Cles, "RouteY") : RB = Liste(Cles, "RouteBrin") : Pins = Liste(Cles, "Pins")
+                RX = Liste(Cles, "RouteX") : RY = Liste(Cles, "RouteY") : RB = Liste(Cles, "RouteBrin") : Pins = If(Liste(Cles, "Pins"), Pins)
                 If C < 1 OrElse H < 1 OrElse RX.Length < 2 OrElse RY.Length <> RX.Length OrElse RB.Length <> RX.Length _
                     OrElse RY.Any(Function(Y) Y < 0 OrElse Y >= DY) OrElse Pins.Length Mod 3 <> 0 Then Throw New InvalidDataException()
                 For i As Integer = 0 To Pins.Length - 1 Step 3
