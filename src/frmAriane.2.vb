@@ -420,8 +420,8 @@ Partial Public Class frmAriane
         Return Choix
     End Function
 
-    ''' <summary>Les demi-passes et les brins du tracé, ce qu'un noeud libre doit avoir pour être calculé et
-    ''' dessiné ; le pas à pas va jusqu'à la dernière.</summary>
+    ''' <summary>Les demi-passes, les brins et les croisements du tracé : ce qu'un noeud libre doit avoir pour être
+    ''' dessiné (le tableau ouvert d'un fichier est un noeud de type 3) ; le pas à pas va jusqu'à la dernière.</summary>
     Private Sub BrinsPins()
         With ZTC(0)
             Dim Debuts As New List(Of Integer), Brins As New HashSet(Of Integer)
@@ -431,6 +431,7 @@ Partial Public Class frmAriane
             .DPRoute = Debuts.ToArray() : .NbDP = Debuts.Count : .NbBrin = Brins.Count
             ZTR(0).DPEnCours = .NbDP
         End With
+        CalculCroisements()
     End Sub
 
     ''' <summary>Un tableau à pins ouvert (btnPinOuvrir) : sa taille dans les compteurs, ses seules pins dans
@@ -483,6 +484,8 @@ Partial Public Class frmAriane
             Return False
         End If
         lblFichierAri.Text = ZTI(0).FichierCourt
+        ' Le tableau à pins (btnPinOuvrir) : ses pins et son tracé, à continuer.
+        If ZTR(0).Mode = 2 Then OuverturePins()
         Return True
     End Function
 
@@ -617,7 +620,8 @@ Partial Public Class frmAriane
                 C = Integer.Parse(Cles("Circonference")) : H = Integer.Parse(Cles("Hauteur"))
                 DX = Math.Max(Integer.Parse(Cles("DimensionX")), C * Gap2 + 1) : DY = Math.Max(Integer.Parse(Cles("DimensionY")), H * Gap2 + 1)
                 RX = Liste(Cles, "RouteX") : RY = Liste(Cles, "RouteY") : RB = Liste(Cles, "RouteBrin") : Pins = If(Liste(Cles, "Pins"), Pins)
-                If C < 1 OrElse H < 1 OrElse RX.Length < 2 OrElse RY.Length <> RX.Length OrElse RB.Length <> RX.Length _
+                ' Un tableau à pins (mode 2) peut n'avoir encore que ses pins.
+                If C < 1 OrElse H < 1 OrElse RX.Length < If(ZTR(0).Mode = 2, 0, 2) OrElse RY.Length <> RX.Length OrElse RB.Length <> RX.Length _
                     OrElse RY.Any(Function(Y) Y < 0 OrElse Y >= DY) OrElse Pins.Length Mod 3 <> 0 Then Throw New InvalidDataException()
                 For i As Integer = 0 To Pins.Length - 1 Step 3
                     If Pins(i) < 0 OrElse Pins(i) >= DX OrElse Pins(i + 1) < 0 OrElse Pins(i + 1) >= DY Then Throw New InvalidDataException()
@@ -650,7 +654,7 @@ Partial Public Class frmAriane
             With ZTC(0)
                 .Circonference = C : .Hauteur = H : .DimensionX = Integer.Parse(Cles("DimensionX")) : .DimensionY = Integer.Parse(Cles("DimensionY"))
                 .Bas = Integer.Parse(Cles("Bas")) : .Passes = Integer.Parse(Cles("NbPasses")) : .NbBight = Integer.Parse(Cles("NbGanses"))
-                .RouteX = RX : .RouteY = RY : .RouteBrin = RB : .NbBrin = RB.Max() + 1
+                .RouteX = RX : .RouteY = RY : .RouteBrin = RB : .NbBrin = If(RB.Length > 0, RB.Max() + 1, 0)
                 Dim Debuts As New List(Of Integer)
                 For i As Integer = 0 To RB.Length - 2
                     If RB(i + 1) = RB(i) Then Debuts.Add(i)

@@ -42,6 +42,19 @@ Public Class PinsTests
         Return ZTC(0).Cadre.Cast(Of Integer).Count(Function(c) c = Code)
     End Function
 
+    ''' <summary>Saves with btnPinSauve or btnPinFin, the licence state set behind the check.</summary>
+    Private Shared Function Sauve(F As Global.Ariane.frmAriane, Bouton As Button) As String
+        Dim Fichier = Path.Combine(Path.GetTempPath(), "ariane-pins-" & Process.GetCurrentProcess().Id & ".Ari")
+        Dim Reponse = ZTR(0).Reponse, Poursuite = ZTR(0).Poursuite
+        ZTR(0).Reponse = 1 : ZTR(0).Poursuite = 0
+        Try
+            Dialogue(F.ArianeSauve, Fichier, Sub() Bouton.PerformClick())
+        Finally
+            ZTR(0).Reponse = Reponse : ZTR(0).Poursuite = Poursuite
+        End Try
+        Return Fichier
+    End Function
+
     <Fact>
     Public Sub LeTableauSuitSesCompteurs()
         Sur(Sub(F)
@@ -156,6 +169,82 @@ Public Class PinsTests
                     ZTR(0).Poursuite = Poursuite
                 End Try
             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LeTableauSauveSeRouvreDansLeMemeEtat()
+        Dim Fichier As String = Nothing
+        Sur(Sub(F)
+                TeteDeTurc(F)
+                F.chkPinTracage.Checked = False
+                Clic(F, 2, 2)
+                Dim Cadre = CType(ZTC(0).Cadre.Clone(), Integer(,)), Routes = ZTC(0).RouteX.Take(9).ToArray()
+                Dim Image = New Bitmap(F.pcbAriane.Image)
+                Fichier = Sauve(F, F.btnPinSauve)
+                F.numPinLargeur.Value = 10
+                Appel(F, "NumPin_Click", F.numPinLargeur, EventArgs.Empty)
+                Dialogue(F.ArianeOuvrir, Fichier, Sub() F.btnPinOuvrir.PerformClick())
+                Assert.Equal(2, ZTR(0).Mode)
+                Assert.Equal(8, CInt(F.numPinLargeur.Value))
+                Assert.Equal(Cadre, ZTC(0).Cadre)
+                Assert.Equal(Routes, ZTC(0).RouteX)
+                Assert.Equal(1, ZTR(0).PoseMemoDepart(0, 0))
+                Dim Apres = CType(F.pcbAriane.Image, Bitmap)
+                Assert.Equal(Image.Size, Apres.Size)
+                For X As Integer = 0 To Image.Width - 1
+                    Assert.Equal(Image.GetPixel(X, X Mod Image.Height), Apres.GetPixel(X, X Mod Image.Height))
+                Next
+                ' The trace goes on with a new strand.
+                F.chkPinTracage.Checked = True
+                Clic(F, 2, 0, 2, 2)
+                Assert.Equal(9, ZTC(0).NbDP)
+                Assert.Equal(2, ZTC(0).NbBrin)
+            End Sub)
+        File.Delete(Fichier)
+    End Sub
+
+    <Fact>
+    Public Sub LaFinDuTableauDessineLeNoeudEtSesCroisements()
+        Dim Fichier As String = Nothing
+        Sur(Sub(F)
+                TeteDeTurc(F)
+                Dim Tableau = New Bitmap(F.pcbAriane.Image)
+                Fichier = Sauve(F, F.btnPinFin)
+                Assert.Equal(3, ZTR(0).TypNoeud)
+                Assert.True(F.radType3.Checked)
+                Assert.False(F.GroupBox4.Visible)
+                Assert.Equal("8", F.txtCroise.Text)
+                Assert.Equal("1", F.txtStrand.Text)
+                Assert.Equal("8", F.txtNbDP.Text)
+                Assert.Equal(8, F.lstResultat.Items.Count)
+                For Each Ligne As ListViewItem In F.lstResultat.Items
+                    Assert.True(Ligne.SubItems(3).Text = "O U" OrElse Ligne.SubItems(3).Text = "U O", Ligne.SubItems(3).Text)
+                Next
+                ' The strand under a crossing is cut there, the board's trace was not.
+                Dim P = CType(Appel(F, "Ecran", (ZTC(0).CroiX(0) - 1) / 10, ZTC(0).CroiY(0) / 10), PointF)
+                Dim Trait = Function(B As Bitmap) (From X In Enumerable.Range(CInt(P.X) - 5, 11) From Y In Enumerable.Range(CInt(P.Y) - 5, 11)
+                                                   Where B.GetPixel(X, Y).ToArgb() = Couleur(0).ToArgb()).Count()
+                Assert.True(Trait(CType(F.pcbAriane.Image, Bitmap)) < Trait(Tableau))
+            End Sub)
+        File.Delete(Fichier)
+    End Sub
+
+    <Fact>
+    Public Sub UnTableauSansTraceSeRouvre()
+        Dim Fichier As String = Nothing
+        Sur(Sub(F)
+                Tableau(F, 8, 3, 2, 1)
+                Clic(F, 2, 2)
+                Fichier = Sauve(F, F.btnPinSauve)
+                F.btnRazPosePins.PerformClick()
+                Dialogue(F.ArianeOuvrir, Fichier, Sub() F.btnPinOuvrir.PerformClick())
+                Assert.Equal(230, ZTC(0).Cadre(21, 20))
+                Assert.Equal(0, ZTC(0).NumHP)
+                F.chkPinTracage.Checked = True
+                Clic(F, 2, 2, 4, 0)
+                Assert.Equal(1, ZTC(0).NbDP)
+            End Sub)
+        File.Delete(Fichier)
     End Sub
 
 End Class
