@@ -1,16 +1,20 @@
 ''' <summary>The pin board (mode 2, issue 6): through the program's own handlers and mouse.</summary>
 Public Class PinsTests
 
-    ''' <summary>Runs Travail on the window, then puts back mode 0 and type 1.</summary>
+    ''' <summary>Runs Travail on the window, then puts back mode 0 and the knot type it found.</summary>
     Private Shared Sub Sur(Travail As Action(Of Global.Ariane.frmAriane))
         Executer(Sub()
                      Dim F = FenetreAriane()
+                     Dim Type = ZTR(0).TypNoeud, Haut = F.numEmpilementHaut.Value
                      Try
                          Travail(F)
                      Finally
                          F.chkPinTracage.Checked = False
-                         F.rad1.PerformClick()
-                         If ZTR(0).TypNoeud <> 1 Then F.radType1.PerformClick()
+                         Messages(Sub()
+                                      F.rad1.PerformClick()
+                                      If ZTR(0).TypNoeud <> Type Then If Type = 2 Then F.radType2.PerformClick() Else F.radType1.PerformClick()
+                                  End Sub)
+                         F.numEmpilementHaut.Value = Haut
                      End Try
                  End Sub)
     End Sub
