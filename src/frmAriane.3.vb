@@ -107,7 +107,8 @@ Partial Public Class frmAriane
 
     ''' <summary>Vrai quand les compteurs ne sont plus les figures du noeud dessiné.</summary>
     Private Function FiguresChangees() As Boolean
-        If ZTR(0).TypNoeud = 3 Then Return False
+        ' Le tableau à pins et un noeud libre ne viennent pas des compteurs.
+        If ZTR(0).TypNoeud = 3 OrElse ZTR(0).Mode = 2 Then Return False
         With ZTC(0)
             Return .Ganses <> numEmpilementBas.Value OrElse .Anse <> numAnseBas.Value OrElse .Decalage <> numX.Value _
                 OrElse .Passes * If(.Miroir = 1, -1, 1) <> numLargeur.Value _

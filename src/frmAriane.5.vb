@@ -371,6 +371,7 @@ Partial Public Class frmAriane
             Exit Sub
         End If
         Outils.Enabled = True
+        btnChgtSens.Visible = False
         If ZTR(0).Mode = 1 Then ZTR(0).DPEnCours = 1
         Retracage()
         If ZTR(0).Mode = 1 Then AffichageDP(1)

@@ -3,6 +3,9 @@ Public Class NoeudTests
 
     ''' <summary>Sets the figures as a user types them, then the spinner's own click handler runs.</summary>
     Private Shared Sub Figures(F As Global.Ariane.frmAriane, Ganses As Integer, Passes As Integer, Anse As Integer)
+        If ZTR(0).Mode <> 0 Then F.rad1.PerformClick()
+        If ZTR(0).TypNoeud <> 1 Then F.radType1.PerformClick()
+        F.numX.Value = 0
         F.numEmpilementBas.Value = Ganses
         F.numAnseBas.Value = Anse
         F.numLargeur.Value = Passes
@@ -45,6 +48,7 @@ Public Class NoeudTests
     Public Sub LePreset8L5BDonneUnBonnetTurcAlterne()
         Executer(Sub()
                      Dim F = FenetreAriane()
+                     Figures(F, 9, 6, 2)
                      For Essai As Integer = 1 To 2
                          F.L5BToolStripMenuItem.PerformClick()
                          Assert.Equal("5", F.numEmpilementBas.Value.ToString)
@@ -114,6 +118,7 @@ Public Class NoeudTests
     Public Sub LesModesEtLesTypesChangentLeursPanneaux()
         Executer(Sub()
                      Dim F = FenetreAriane()
+                     Figures(F, 9, 6, 2)
                      F.rad2.PerformClick()
                      Assert.Equal(1, ZTR(0).Mode)
                      F.rad4.PerformClick()

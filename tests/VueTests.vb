@@ -27,6 +27,7 @@ Public Class VueTests
 
     Private Shared Sub Normal(F As Global.Ariane.frmAriane)
         F.rad1.PerformClick()
+        If ZTR(0).TypNoeud <> 1 Then F.radType1.PerformClick()
         F.L5BToolStripMenuItem.PerformClick()
         F.Normal.PerformClick()
     End Sub
