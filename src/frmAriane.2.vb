@@ -420,17 +420,21 @@ Partial Public Class frmAriane
         Return Choix
     End Function
 
+    ''' <summary>Les demi-passes des Nombre premiers points des routes : deux points qui se suivent sur un même brin.</summary>
+    Private Sub DemiPassesDesRoutes(ByVal Nombre As Integer)
+        Dim Debuts As New List(Of Integer)
+        For i As Integer = 0 To Nombre - 2
+            If ZTC(0).RouteBrin(i) = ZTC(0).RouteBrin(i + 1) Then Debuts.Add(i)
+        Next
+        ZTC(0).DPRoute = Debuts.ToArray() : ZTC(0).NbDP = Debuts.Count
+    End Sub
+
     ''' <summary>Les demi-passes, les brins et les croisements du tracé : ce qu'un noeud libre doit avoir pour être
     ''' dessiné (le tableau ouvert d'un fichier est un noeud de type 3) ; le pas à pas va jusqu'à la dernière.</summary>
     Private Sub BrinsPins()
-        With ZTC(0)
-            Dim Debuts As New List(Of Integer), Brins As New HashSet(Of Integer)
-            For i As Integer = 0 To .NumHP - 2
-                If .RouteBrin(i) = .RouteBrin(i + 1) Then Debuts.Add(i) : Brins.Add(.RouteBrin(i))
-            Next
-            .DPRoute = Debuts.ToArray() : .NbDP = Debuts.Count : .NbBrin = Brins.Count
-            ZTR(0).DPEnCours = .NbDP
-        End With
+        DemiPassesDesRoutes(ZTC(0).NumHP)
+        ZTC(0).NbBrin = ZTC(0).DPRoute.Select(Function(R) ZTC(0).RouteBrin(R)).Distinct().Count()
+        ZTR(0).DPEnCours = ZTC(0).NbDP
         CalculCroisements()
     End Sub
 
@@ -655,13 +659,9 @@ Partial Public Class frmAriane
                 .Circonference = C : .Hauteur = H : .DimensionX = Integer.Parse(Cles("DimensionX")) : .DimensionY = Integer.Parse(Cles("DimensionY"))
                 .Bas = Integer.Parse(Cles("Bas")) : .Passes = Integer.Parse(Cles("NbPasses")) : .NbBight = Integer.Parse(Cles("NbGanses"))
                 .RouteX = RX : .RouteY = RY : .RouteBrin = RB : .NbBrin = If(RB.Length > 0, RB.Max() + 1, 0)
-                Dim Debuts As New List(Of Integer)
-                For i As Integer = 0 To RB.Length - 2
-                    If RB(i + 1) = RB(i) Then Debuts.Add(i)
-                Next
-                .DPRoute = Debuts.ToArray() : .NbDP = Debuts.Count
                 ReDim .Cadre(DX - 1, DY - 1)
             End With
+            DemiPassesDesRoutes(RB.Length)
         End If
         TraitementNum()
         ' Des figures refusées par LectureFigures, qui a dit pourquoi : le noeud dessiné reste l'ancien.
