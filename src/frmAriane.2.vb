@@ -641,13 +641,20 @@ Partial Public Class frmAriane
             Return False
         End Try
 
+        ' Le noeud en cours, remis tel quel quand le noeud du fichier est refusé plus bas.
+        Dim AvantR As Reglages = ZTR(0), AvantC As Cadres = ZTC(0), AvantT As Trous = ZTT(0), AvantCroise As Integer = trackCroise.Value
+        Dim AvantDP() As List(Of Integer) = CroisementsDP, AvantAlterne() As Integer = EtatAlterne
+        Dim AvantValeurs() As Integer = Compteurs.Select(Function(N) CInt(N.Value)).ToArray()
         ' Compteurs, type et drapeaux posés sans leurs gestionnaires : un seul calcul, celui de TraitementNum.
-        ZTR(0).TypNoeud = Type
-        radType1.Checked = (Type = 1) : radType2.Checked = (Type = 2) : radType3.Checked = (Type = 3)
-        Panel4.Visible = (Type <> 3) : Panel2.Visible = (Type = 2)
-        For k As Integer = 0 To Noms.Length - 1
-            Compteurs(k).Value = Valeurs(k)
-        Next
+        Dim Pose = Sub(T As Integer, V() As Integer)
+                       ZTR(0).TypNoeud = T
+                       radType1.Checked = (T = 1) : radType2.Checked = (T = 2) : radType3.Checked = (T = 3)
+                       Panel4.Visible = (T <> 3) : Panel2.Visible = (T = 2)
+                       For k As Integer = 0 To Noms.Length - 1
+                           Compteurs(k).Value = V(k)
+                       Next
+                   End Sub
+        Pose(Type, Valeurs)
         ZTR(0).MatriceCodeColonne = Valeurs(5) : ZTR(0).MatriceCodeRang = Valeurs(6) : ZTR(0).PremiereLigne = PremiereLigne
         ZTR(0).PresenceMatrice = If(Etats Is Nothing, 0, 1)
         ZTR(0).TypGrille = Grille : ZTR(0).Tangente = Math.Tan(Grille * Math.PI / 180)
@@ -664,15 +671,21 @@ Partial Public Class frmAriane
             DemiPassesDesRoutes(RB.Length)
         End If
         TraitementNum()
-        ' Des figures refusées par LectureFigures, qui a dit pourquoi : le noeud dessiné reste l'ancien.
-        If FiguresChangees() Then Return False
-        If Etats IsNot Nothing Then
-            If Etats.Length <> ZTC(0).NbCroise Then
-                MsgBox("Le fichier " & Nom & " ne peut pas être lu : sa matrice ne donne pas les " & ZTC(0).NbCroise & " croisements du noeud.", MsgBoxStyle.Exclamation, "Ariane")
-                Return False
-            End If
-            ZTC(0).CroiEtat = Etats
+        ' Des figures refusées par LectureFigures, qui a dit pourquoi, ou une matrice qui ne va pas au noeud :
+        ' le noeud d'avant revient, avec ses compteurs, son type, sa grille et son dessin.
+        Dim Refus As Boolean = FiguresChangees()
+        If Not Refus AndAlso Etats IsNot Nothing AndAlso Etats.Length <> ZTC(0).NbCroise Then
+            MsgBox("Le fichier " & Nom & " ne peut pas être lu : sa matrice ne donne pas les " & ZTC(0).NbCroise & " croisements du noeud.", MsgBoxStyle.Exclamation, "Ariane")
+            Refus = True
         End If
+        If Refus Then
+            ZTR(0) = AvantR : ZTC(0) = AvantC : ZTT(0) = AvantT : CroisementsDP = AvantDP : EtatAlterne = AvantAlterne
+            Pose(ZTR(0).TypNoeud, AvantValeurs) : trackCroise.Value = AvantCroise
+            If ZTR(0).Mode = 2 Then PoseManuellePin(0, 0, 1, 205) Else Retracage()
+            AffichageResultats() : BoucleEdition()
+            Return False
+        End If
+        If Etats IsNot Nothing Then ZTC(0).CroiEtat = Etats
         ' Les pins et les départs du tableau à pins, là où InitialisationCadre a marqué le noeud.
         For i As Integer = 0 To Pins.Length - 1 Step 3
             ZTC(0).Cadre(Pins(i), Pins(i + 1)) = Pins(i + 2)
@@ -722,19 +735,23 @@ Partial Public Class frmAriane
         Return Capture
     End Function
 
-    ''' <summary>Ouvre un document du dossier Documents du programme par le bureau (par xdg-open sous Linux :
-    ''' Mono n'y passe pas les documents au bureau).</summary>
+    ''' <summary>Ouvre un document du dossier Documents du programme par le bureau.</summary>
     Private Sub OuvertureDocument(ByVal Nom As String)
-        Dim Chemin As String = Path.Combine(Application.StartupPath, "Documents", Nom)
         Try
-            If Environment.OSVersion.Platform = PlatformID.Unix Then
-                Process.Start("xdg-open", """" & Chemin & """")
-            Else
-                Process.Start(Chemin)
-            End If
+            OuvertureBureau(Path.Combine(Application.StartupPath, "Documents", Nom))
         Catch ex As Exception
             GestionErreur(ex, 0, 0, 0, 0)
         End Try
+    End Sub
+
+    ''' <summary>Passe un document, une adresse (mailto:) ou un lien au bureau : par xdg-open sous Linux, Mono
+    ''' ne les y passant pas.</summary>
+    Friend Shared Sub OuvertureBureau(ByVal Cible As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & Cible & """")
+        Else
+            Process.Start(Cible)
+        End If
     End Sub
 
     ''' <summary>Un PDF d'une page A4, écrit ici : le nom en Helvetica et, dessous, l'image en JPEG (DCTDecode)

@@ -307,7 +307,8 @@ Partial Public Class frmAriane
             Dim R As Integer = .DPRoute(DP) + If(Fin, 1, 0)
             Dim X As Integer = Modulo(If(.Miroir = 1, -1, 1) * (.RouteX(R) - 1) \ Gap2, Math.Max(.Circonference, 1))
             Dim Y As Integer = .RouteY(R) \ Gap2
-            If ZTR(0).TypNoeud = 3 Then Return X & "," & Y
+            ' Un noeud libre, ou un tableau à pins sans empilements : la pin par sa colonne et sa ligne.
+            If ZTR(0).TypNoeud = 3 OrElse .Anse = 0 OrElse .AnseHaut = 0 Then Return X & "," & Y
             If Y <= 2 * (.Anse - 1) Then
                 Return "B" & (X \ (2 * .Anse) + 1) & If(.Anse > 1, "." & (Y \ 2 + 1), "")
             End If

@@ -545,9 +545,10 @@ Partial Public Class frmAriane
         If ZTR(0).Demarre = 0 Then Exit Sub
 
         Select Case ZTR(0).Mode
-            Case 0, 1, 3 : Retracage()
-            ' In pin mode only the frame is redrawn.
-            Case 2 : TracageCadre()
+            ' The figures follow the angle (Lg / Ø) of the knot redrawn.
+            Case 0, 1, 3 : Retracage() : AffichageResultats()
+            ' In pin mode the board is redrawn whole, at the new angle, with its pins and trace.
+            Case 2 : PoseManuellePin(0, 0, 1, 205)
         End Select
 
         frmArianeOutils.ChangementDiamCyl()

@@ -427,6 +427,7 @@ Partial Public Class frmAriane
     End Sub
 
     Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
+        ' Rien ne règle l'intervalle de Timer2 ni ne le démarre : il ne se déclenche jamais.
     End Sub
 
     Private Sub Timer3_Tick(sender As Object, e As EventArgs) Handles Timer3.Tick
@@ -484,11 +485,7 @@ Partial Public Class frmAriane
     End Sub
 
     Private Sub ToolStripPdf_Click(sender As Object, e As EventArgs) Handles ToolStripPdf.Click
-        ' Une page : le nom du noeud et son image ; refusé en version d'évaluation, comme le JPEG.
-        If ZTR(0).Reponse = 0 Then
-            MsgBox(MessageRessource.GetString("Message52"), MsgBoxStyle.OkOnly)
-            Exit Sub
-        End If
+        ' Une page : le nom du noeud et son image.
         Try
             ArianeSauve.InitialDirectory = Configuration.RepertoireTravail
             ArianeSauve.FileName = ""

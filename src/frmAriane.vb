@@ -212,15 +212,18 @@ Partial Public Class frmAriane
         TraitCadre = New Pen(Color.DimGray, 1)
         TraitErreur = New Pen(Color.Red, 3)
         ' Mono ne lève pas le Click d'un NumericUpDown quand on clique sur ses flèches, comme le fait
-        ' Windows : le clic des flèches est rendu au compteur.
+        ' Windows : le clic des flèches est rendu au compteur. Mono lève ce Click avant d'avoir relâché la
+        ' flèche (sa répétition continuerait derrière un message) : il est rendu une fois la flèche relâchée.
         For Each Compteur As NumericUpDown In {numEmpilementBas, numLargeur, numAnseBas, numX, numEmpilementHaut, numCroiseColonne, numCroiseRang, numPinHauteur, numPinLargeur}
             Dim Proprietaire As NumericUpDown = Compteur
             For Each Partie As Control In Compteur.Controls
                 If Partie.GetType().Name = "UpDownSpinner" Then
-                    AddHandler Partie.Click, Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Proprietaire, {EventArgs.Empty})
+                    AddHandler Partie.Click, Sub() Proprietaire.BeginInvoke(New Action(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Proprietaire, {EventArgs.Empty})))
                 End If
             Next
         Next
+        ' Sous Mono, le menu propre à une zone de texte passe avant son ContextMenuStrip.
+        txtMatrice.ContextMenu = Nothing
         ' Sous Mono, les zones de texte de la barre d'outils (pas à pas) prennent une largeur nulle.
         For Each Zone As ToolStripTextBox In {TooltxtDPEnCours, TooltxtPinDep, TooltxtPinArr}
             Zone.TextBox.MinimumSize = New Size(40, 0)

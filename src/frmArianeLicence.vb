@@ -39,14 +39,14 @@ Public Class frmArianeLicence
                 frmAriane.DemandeToolStripMenuItem.Text = MessageRessource.GetString("Message33")
                 Try
                     If sender.name = "btnemail" Then
-                        Process.Start(mailto)
+                        frmAriane.OuvertureBureau(mailto)
                     Else
                         Dim fs As New FileStream(My.Application.Info.DirectoryPath & "\Ariane email.txt", FileMode.Create, FileAccess.Write)
                         Dim sWrt As New StreamWriter(fs)
                         sWrt.WriteLine(mailto)
                         sWrt.WriteLine()
                         sWrt.Close()
-                        Process.Start("notepad.exe", (My.Application.Info.DirectoryPath & "\Ariane email.txt"))
+                        Process.Start("notepad.exe", """" & Path.Combine(My.Application.Info.DirectoryPath, "Ariane email.txt") & """")
 
 
                     End If
@@ -154,7 +154,7 @@ Public Class frmArianeLicence
 
     Private Sub imgPayPal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imgPayPal.Click
         Try
-            Process.Start("https://www.paypal.fr")
+            frmAriane.OuvertureBureau("https://www.paypal.fr")
         Catch ex As Exception
             MsgBox("Erreur au lancement de votre navigateur")
         End Try
@@ -162,7 +162,7 @@ Public Class frmArianeLicence
 
     Private Sub lbl2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lbl2.LinkClicked
         Try
-            Process.Start(lbl2.Text)
+            frmAriane.OuvertureBureau(lbl2.Text)
         Catch ex As Exception
             MsgBox("Erreur au lancement de votre navigateur")
         End Try

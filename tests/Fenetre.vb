@@ -77,12 +77,12 @@ Friend Module Fenetre
     End Sub
 
     ''' <summary>
-    ''' Runs Travail and answers every message box it opens (OK, or the button Reponse).
-    ''' Returns the texts shown, one line each.
+    ''' Runs Travail and answers every message box it opens (OK, or the button Reponse), each after
+    ''' about Attente ms. Returns the texts shown, one line each.
     ''' </summary>
-    Friend Function Messages(Travail As Action, Optional Reponse As DialogResult = DialogResult.OK) As String
+    Friend Function Messages(Travail As Action, Optional Reponse As DialogResult = DialogResult.OK, Optional Attente As Integer = 50) As String
         Dim Textes As New System.Text.StringBuilder
-        Dim Minuteur As New Windows.Forms.Timer With {.Interval = 50}
+        Dim Minuteur As New Windows.Forms.Timer With {.Interval = Attente}
         AddHandler Minuteur.Tick, Sub()
                                       For Each F As Form In Application.OpenForms
                                           If F.GetType().Name = "MessageBoxForm" AndAlso F.Visible Then
@@ -124,6 +124,26 @@ Friend Module Fenetre
             Return Messages(Travail, DialogResult.Yes)
         Finally
             Minuteur.Stop()
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Runs Travail with the desktop stand-ins (stubs/xdg-open, notepad.exe) writing to a journal of
+    ''' their own; returns its lines once Nombre are there (5 s at the most).
+    ''' </summary>
+    Friend Function Ouvertures(Nombre As Integer, Travail As Action) As String()
+        Dim Journal = Path.Combine(Path.GetTempPath(), "ariane-" & Guid.NewGuid().ToString("N") & ".log")
+        Environment.SetEnvironmentVariable("ARIANE_JOURNAL", Journal)
+        Try
+            Travail()
+            Dim Fin = Date.Now.AddSeconds(5)
+            While (Not File.Exists(Journal) OrElse File.ReadAllLines(Journal).Length < Nombre) AndAlso Date.Now < Fin
+                Attendre(50)
+            End While
+            Return If(File.Exists(Journal), File.ReadAllLines(Journal), {})
+        Finally
+            Environment.SetEnvironmentVariable("ARIANE_JOURNAL", Nothing)
+            File.Delete(Journal)
         End Try
     End Function
 

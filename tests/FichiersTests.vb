@@ -187,6 +187,15 @@ Public Class FichiersTests
                 Assert.Contains("introuvable", Messages(Sub() Assert.False(CBool(Appel(F, "ChargementFichierARIV5", "x")))))
                 F.txtMatrice.Text = "1 2"
                 Assert.Contains("35 croisements", Messages(Sub() F.ChargementMatriceToolStripMenuItem.PerformClick()))
+                ' A 7L5B at 60 degrees whose matrix is not its 30 crossings: the 8L5B at 45 degrees stays.
+                Dim Image = New Bitmap(F.pcbAriane.Image)
+                File.WriteAllText(Fichier, String.Join(vbLf, "Ariane=V3", "Type=1", "Ganses=5", "Anse=1", "Passes=7", "EmpilementHaut=5", "X=1", "Grille=60",
+                                                       "Croise=15", "CodeColonne=1", "CodeRang=1", "PremiereLigne=0", "Matrice=1 2 1"))
+                Assert.Contains("30 croisements", Dialogue(F.ArianeOuvrir, Fichier, Sub() F.OuvrirToolStripButton.PerformClick()))
+                Assert.Equal({8D, "35", 45, 1.0, Nom}, {F.numLargeur.Value, F.txtCroise.Text, ZTR(0).TypGrille, Math.Round(ZTR(0).Tangente, 6), F.lblFichierAri.Text})
+                Assert.True(F.radGrille3.Checked)
+                Assert.Equal(Image.Size, F.pcbAriane.Image.Size)
+                Assert.Equal(Image.GetPixel(Image.Width \ 2, Image.Height \ 2), CType(F.pcbAriane.Image, Bitmap).GetPixel(Image.Width \ 2, Image.Height \ 2))
             Finally
                 File.Delete(Fichier)
             End Try
@@ -201,12 +210,9 @@ Public Class FichiersTests
             Dim Jpeg = Temporaire(".Jpg"), Pdf = Temporaire(".pdf")
             Try
                 Assert.Equal(0, ZTR(0).Reponse)
-                Assert.NotEqual("", Messages(Sub() F.ToolStripPdf.PerformClick()))
-                Assert.False(File.Exists(Pdf))
-                Licencie(Sub()
-                             Dialogue(F.ArianeSauve, Jpeg, Sub() F.JpgTool.PerformClick())
-                             Dialogue(F.ArianeSauve, Pdf, Sub() F.ToolStripPdf.PerformClick())
-                         End Sub)
+                ' The PDF is written in the evaluation version too.
+                Assert.Equal("", Dialogue(F.ArianeSauve, Pdf, Sub() F.ToolStripPdf.PerformClick()))
+                Licencie(Sub() Dialogue(F.ArianeSauve, Jpeg, Sub() F.JpgTool.PerformClick()))
                 Using Image = Drawing.Image.FromFile(Jpeg)
                     Assert.Equal(Imaging.ImageFormat.Jpeg, Image.RawFormat)
                     Assert.Equal(F.pcbAriane.Image.Size, Image.Size)
@@ -233,29 +239,19 @@ Public Class FichiersTests
     Public Sub LesDocumentsDeLAideDeSchaakeEtDeLOngletInfoSOuvrent()
         Executer(Sub()
             Dim F = FenetreAriane()
-            Dim Journal = Temporaire(".log")
-            Environment.SetEnvironmentVariable("ARIANE_JOURNAL", Journal)
-            Try
-                Dim Items = {F.ManuelUtilisateurToolStripMenuItem, F.ManuelUtilisateurV2ToolStripMenuItem, F.ManuelUtilisateurV1ToolStripMenuItem,
-                             F.ManuelUtilisateurLicenceToolStripMenuItem, F.TutorielArianeToolStripMenuItem, F.InformationToolStripMenuItem,
-                             F.SchaakeToolStripMenuItem, F.SchaakeGrillesEtSolutionsToolStripMenuItem, F.WebToolStripMenuItem}
-                For Each Item In Items
-                    Assert.Equal("", Messages(Sub() Item.PerformClick()))
-                Next
-                Dim Fin = Date.Now.AddSeconds(5)
-                While (Not File.Exists(Journal) OrElse File.ReadAllLines(Journal).Length < Items.Length) AndAlso Date.Now < Fin
-                    Attendre(50)
-                End While
-                Dim Ouverts = File.ReadAllLines(Journal).Select(Function(l) l.Substring("xdg-open ".Length)).ToList()
-                Assert.Equal(Items.Length, Ouverts.Distinct().Count())
-                For Each Document In Ouverts
-                    Assert.True(File.Exists(Document), Document)
-                Next
-                Assert.Contains(Ouverts, Function(d) d.EndsWith("Manuel utilisateur V2.html"))
-            Finally
-                Environment.SetEnvironmentVariable("ARIANE_JOURNAL", Nothing)
-                File.Delete(Journal)
-            End Try
+            Dim Items = {F.ManuelUtilisateurToolStripMenuItem, F.ManuelUtilisateurV2ToolStripMenuItem, F.ManuelUtilisateurV1ToolStripMenuItem,
+                         F.ManuelUtilisateurLicenceToolStripMenuItem, F.TutorielArianeToolStripMenuItem, F.InformationToolStripMenuItem,
+                         F.SchaakeToolStripMenuItem, F.SchaakeGrillesEtSolutionsToolStripMenuItem, F.WebToolStripMenuItem}
+            Dim Ouverts = Ouvertures(Items.Length, Sub()
+                                                       For Each Item In Items
+                                                           Assert.Equal("", Messages(Sub() Item.PerformClick()))
+                                                       Next
+                                                   End Sub).Select(Function(l) l.Substring("xdg-open ".Length)).ToList()
+            Assert.Equal(Items.Length, Ouverts.Distinct().Count())
+            For Each Document In Ouverts
+                Assert.True(File.Exists(Document), Document)
+            Next
+            Assert.Contains(Ouverts, Function(d) d.EndsWith("Manuel utilisateur V2.html"))
         End Sub)
     End Sub
 

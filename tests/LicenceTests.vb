@@ -148,6 +148,19 @@ Public Class LicenceTests
     End Sub
 
     <Fact>
+    Public Sub LaDemandeParEmailPasseAuBureauAvecLesValeursTapees()
+        Executer(Sub()
+            FenetreAriane()
+            Dim L = Licence(0)
+            Valider(L, L.txtNom, "Dupont") : Valider(L, L.txtPrenom, "Jean") : Valider(L, L.txtMail, "jean@dupont.fr")
+            Dim Lignes = Ouvertures(1, Sub() Appel(L, "btnemail_Click", L.btnemail, EventArgs.Empty))
+            Assert.Single(Lignes)
+            Assert.StartsWith("xdg-open mailto:", Lignes(0))
+            Assert.Contains(Msg(30) & "Dupont%0A" & Msg(31) & "Jean%0A" & Msg(32) & "jean@dupont.fr", Lignes(0))
+        End Sub)
+    End Sub
+
+    <Fact>
     Public Sub UnCodeSaisiEstRefuse()
         Executer(Sub()
             Dim F = FenetreAriane()

@@ -114,6 +114,32 @@ Public Class NoeudTests
                  End Sub)
     End Sub
 
+    ''' <summary>A click on a spinner's up or down arrow, as the window system hands it to the arrow part.</summary>
+    Private Shared Sub Fleche(Compteur As NumericUpDown, Haut As Boolean)
+        Dim Partie = Compteur.Controls.Cast(Of Control)().First(Function(c) c.GetType().Name = "UpDownSpinner")
+        Dim Position As New IntPtr((If(Haut, 2, Partie.Height - 2) << 16) Or (Partie.Width \ 2))
+        For Each Numero In {&H201, &H202}
+            GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Partie, {Message.Create(Partie.Handle, Numero, New IntPtr(If(Numero = &H201, 1, 0)), Position)})
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub UnClicSurUneFlecheFaitUnPasEtLaLimiteDeLEvaluationTient()
+        Executer(Sub()
+                     Dim F = FenetreAriane()
+                     Figures(F, 9, 6, 2)
+                     Assert.Equal("", Messages(Sub() Fleche(F.numLargeur, True)))
+                     Assert.Equal("7", F.txtLead.Text)
+                     F.numLargeur.Value = 12
+                     ' The message stays up a second, as a user reads it, while the arrow's repeat could run on.
+                     Assert.Contains("limitée", Messages(Sub() Fleche(F.numLargeur, True), Attente:=1000))
+                     Attendre(300)
+                     Assert.Equal(12, CInt(F.numLargeur.Value))
+                     Assert.Equal("12", F.txtLead.Text)
+                     Figures(F, 9, 6, 2)
+                 End Sub)
+    End Sub
+
     <Fact>
     Public Sub LesModesEtLesTypesChangentLeursPanneaux()
         Executer(Sub()

@@ -163,12 +163,17 @@ Public Class PinsTests
     <Fact>
     Public Sub LEvaluationRefuseDeSauverLeTableau()
         Sur(Sub(F)
+                If ZTR(0).TypNoeud <> 1 Then F.radType1.PerformClick()
                 TeteDeTurc(F)
                 Dim Poursuite = ZTR(0).Poursuite
                 ZTR(0).Poursuite = 1
                 Try
                     Assert.Contains("version d'évaluation", Messages(Sub() F.btnPinSauve.PerformClick()))
                     Assert.Null(ZTI(0).FichierLong)
+                    ' Back in step by step, a click shows the next half-pass from pin to pin.
+                    Clic(F, 1, 1)
+                    Dim Pins = {"0,0", "3,3", "6,0", "1,3", "4,0", "7,3", "2,0", "5,3", "0,0"}, k = CInt(F.TooltxtDPEnCours.Text)
+                    Assert.Equal({Pins(k - 1), Pins(k)}, {F.TooltxtPinDep.Text, F.TooltxtPinArr.Text})
                 Finally
                     ZTR(0).Poursuite = Poursuite
                 End Try

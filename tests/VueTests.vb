@@ -60,6 +60,7 @@ Public Class VueTests
                      Dim Hauteur45 = F.pcbAriane.Height
                      F.radGrille1.PerformClick()
                      Assert.Equal(30, ZTR(0).TypGrille)
+                     Dim Ratio = F.txtRatioLg.Text : Appel(F, "TraitementNum") : Assert.Equal(F.txtRatioLg.Text, Ratio)
                      Assert.True(F.pcbAriane.Height < Hauteur45)
                      F.radGrille2.PerformClick()
                      Assert.Equal(60, ZTR(0).TypGrille)
