@@ -136,6 +136,8 @@ Partial Public Class frmAriane
             End If
         Catch ex As Exception
             GestionErreur(ex, 0, 0, 0, 0)
+        Finally
+            If Capture IsNot Nothing Then Capture.Dispose()
         End Try
     End Sub
 #End Region
