@@ -60,7 +60,7 @@ Partial Public Class frmAriane
         If ZTR(0).TypNoeud = 2 Then
             Haut = CInt(numEmpilementHaut.Value)
             If Lignes Mod Haut <> 0 Then
-                numEmpilementHaut.Value = If(Prec1 > 0 AndAlso Lignes Mod Prec1 = 0, Prec1, Ganses)
+                numEmpilementHaut.Value = If(EmpilementHautPrecedent > 0 AndAlso Lignes Mod EmpilementHautPrecedent = 0, EmpilementHautPrecedent, Ganses)
                 Return "L'empilement du haut doit diviser ganses x anse (" & Lignes & ")."
             End If
         End If
@@ -69,7 +69,7 @@ Partial Public Class frmAriane
         If 2L * Lignes * Hauteur > 40000 Then Return "Ce noeud est trop grand pour être dessiné (" & 2 * Lignes & " x " & Hauteur & ")."
         ' Les sommets du haut doivent tomber sur la grille : X a la parité de la hauteur.
         If (CInt(numX.Value) - Hauteur) Mod 2 <> 0 Then numX.Value = numX.Value + 1
-        Prec1 = Haut : Prec2 = AnseHaut
+        EmpilementHautPrecedent = Haut : AnseHautPrecedente = AnseHaut
         With ZTC(0)
             .Ganses = Ganses : .Anse = Anse : .Passes = Math.Abs(Passes) : .Miroir = If(Passes < 0, 1, 0)
             .EmpilementHaut = Haut : .AnseHaut = AnseHaut : .Decalage = CInt(numX.Value)

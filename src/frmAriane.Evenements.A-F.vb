@@ -56,17 +56,17 @@ Partial Public Class frmAriane
         ' Each row is selected by the menu item's tag (0 to 7) and holds numEmpilementBas,
         ' numLargeur, numAnseBas and a flag; rows whose flag is 0 are refused while Reponse is 0.
         ' For example, tag 2 gives 8 and 5.
-        Dim Liste2(,) As Byte = {{4, 17, 1, 1}, {5, 8, 1, 1}, {8, 5, 1, 0}, {21, 13, 1, 0}, _
+        Dim BonnetsTurcs(,) As Byte = {{4, 17, 1, 1}, {5, 8, 1, 1}, {8, 5, 1, 0}, {21, 13, 1, 0}, _
                                 {13, 21, 1, 0}, {13, 8, 1, 0}, {8, 13, 1, 0}, {7, 12, 1, 0}}
 
-        If ZTR(0).Reponse = 0 And Liste2(CInt(sender.tag), 3) = 0 Then
+        If ZTR(0).Reponse = 0 And BonnetsTurcs(CInt(sender.tag), 3) = 0 Then
             MsgBox(MessageRessource.GetString("Message56"), vbCritical, "Stop")
             Exit Sub
         End If
 
-        numEmpilementBas.Value = Liste2(CInt(sender.tag), 0)
-        numLargeur.Value = Liste2(CInt(sender.tag), 1)
-        numAnseBas.Value = Liste2(CInt(sender.tag), 2)
+        numEmpilementBas.Value = BonnetsTurcs(CInt(sender.tag), 0)
+        numLargeur.Value = BonnetsTurcs(CInt(sender.tag), 1)
+        numAnseBas.Value = BonnetsTurcs(CInt(sender.tag), 2)
 
         ' Rad_Click gets rad1 (no tag: mode 0); the menu item keeps its tag for the next click.
         Rad_Click(rad1, e)
@@ -399,7 +399,7 @@ Partial Public Class frmAriane
 
     End Sub
 
-    Private Sub CodageRangToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+    Private Sub NoeudToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
     Handles BotonOriental11L9BToolStripMenuItem.Click, Gaucho13L8B2PassesToolStripMenuItem.Click, _
     BotonOrientalToolStripMenuItem.Click, _
     BotonOriental19L11BToolStripMenuItem.Click, Gaucho13L8B3PassesToolStripMenuItem.Click, _

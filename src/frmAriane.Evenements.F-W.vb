@@ -19,8 +19,8 @@ Partial Public Class frmAriane
             ZTR(0).SansModif = 1
         End If
         Me.Text = Me.Text & " - V" & My.Application.Info.Version.ToString
-        Prec1 = numEmpilementHaut.Value
-        Prec2 = ZTC(0).AnseHaut
+        EmpilementHautPrecedent = numEmpilementHaut.Value
+        AnseHautPrecedente = ZTC(0).AnseHaut
         ' A stored value outside a control's Minimum or Maximum throws, and every assignment after
         ' it in this block is skipped.
         Try
@@ -257,10 +257,10 @@ Partial Public Class frmAriane
         End If
         chkTrou.CheckState = CheckState.Unchecked
         ChkTrou_CheckedChanged(sender, e)
-        ' Test is 1 while the body runs, so a nested call returns at once. It goes back to 0 only
+        ' LargeurEnCours is 1 while the body runs, so a nested call returns at once. It goes back to 0 only
         ' on the last line.
-        If Test <> 0 Then Exit Sub
-        Test = 1
+        If LargeurEnCours <> 0 Then Exit Sub
+        LargeurEnCours = 1
         ZTR(0).GestionMolette = 0
         If ZTR(0).Poursuite Then
             ' With Poursuite set, the width is held to 1 to 12, with a message whenever it is
@@ -290,7 +290,7 @@ Partial Public Class frmAriane
         End If
         TraitementNum()
         frmArianeOutils.ChangementDiamCyl()
-        Test = 0
+        LargeurEnCours = 0
     End Sub
 #End Region
 #Region "Valeur du X"

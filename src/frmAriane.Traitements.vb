@@ -575,7 +575,7 @@ Partial Public Class frmAriane
         Next
     End Sub
 
-    ''' <summary>Un noeud du sous-menu Démo, ouvert comme ceux du menu Noeuds (CodageRangToolStripMenuItem_Click).</summary>
+    ''' <summary>Un noeud du sous-menu Démo, ouvert comme ceux du menu Noeuds (NoeudToolStripMenuItem_Click).</summary>
     Private Sub DemoItem_Click(ByVal sender As Object, ByVal e As EventArgs)
         rad1.Checked = True
         frmArianeCouleur.Visible = False

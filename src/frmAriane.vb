@@ -175,12 +175,12 @@ Partial Public Class frmAriane
     ''' cultures, then the neutral resources, and returns Nothing when the key is in none of them.
     ''' </summary>
     Private ReadOnly MessageRessource As ResourceManager
-    Private Prec1 As Integer
-    Private Prec2 As Integer
+    Private EmpilementHautPrecedent As Integer
+    Private AnseHautPrecedente As Integer
     Private ReadOnly Serial As ArianeDivers
     Private ReadOnly b_Down As Boolean
     Private PT As Point
-    Private Test As Integer
+    Private LargeurEnCours As Integer
     ''' <summary>
     ''' ReadOnly fixes only the reference, which is set in the declaration or the constructor. The
     ''' pen's Color, Width and DashStyle can still be changed, and any change shows in every later
