@@ -4,9 +4,6 @@ Imports System.Math
 Partial Public Class frmAriane
     Inherits System.Windows.Forms.Form
 
-    Private n As Integer
-    Private r As Integer
-
 #Region "Chargement de la page principale"
     Private Sub FrmAriane_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If (Configuration.LicenceNom.Trim <> "" And Configuration.LicencePrenom.Trim <> "" And Configuration.LicenceEmail.Trim <> "") Then

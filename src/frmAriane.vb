@@ -168,7 +168,6 @@ Partial Public Class frmAriane
     ''' other threads must go through Invoke or BeginInvoke.
     ''' </summary>
     Private Shared NouveauThread As Thread
-    Private LongTraitX As Integer 'Pour le quadrillage
     Private LongTraitY As Integer 'Pour le quadrillage
     ''' <summary>
     ''' Only a constructor can set this. GetString searches the current UI culture, then its parent
@@ -178,8 +177,6 @@ Partial Public Class frmAriane
     Private EmpilementHautPrecedent As Integer
     Private AnseHautPrecedente As Integer
     Private ReadOnly Serial As ArianeDivers
-    Private ReadOnly b_Down As Boolean
-    Private PT As Point
     Private LargeurEnCours As Integer
     ''' <summary>
     ''' ReadOnly fixes only the reference, which is set in the declaration or the constructor. The
