@@ -345,8 +345,7 @@ Partial Public Class frmAriane
     Private Sub AffichageEtats()
         With ZTC(0)
             If .NbDP = 0 Then Exit Sub
-            Dim Seq As String = Sequence(0)
-            txtDeDP1.Text = Seq
+            txtDeDP1.Text = Sequence(0)
             Dim Dessus1 As Integer = 0, Dessous1 As Integer = 0
             For Each Numero As Integer In CroisementsDP(0)
                 If Dessus(Numero, 0) Then Dessus1 += 1 Else Dessous1 += 1

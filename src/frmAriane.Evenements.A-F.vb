@@ -173,8 +173,7 @@ Partial Public Class frmAriane
                 ' An empty FichierLong means the pin save was refused or cancelled, so the knot
                 ' falls back to trace type 1.
                 If ZTI(0).FichierLong <> Nothing Then
-                    Dim FichierInfo As FileInfo = New FileInfo(ZTI(0).FichierLong)
-                    ZTI(0).FichierCourt = FichierInfo.Name
+                    ZTI(0).FichierCourt = New FileInfo(ZTI(0).FichierLong).Name
                     ' Only the short file name is passed to the loader.
                     If ChargementFichierARIV3(ZTI(0).FichierCourt) = True Then
                         ZTR(0).Mode = 1 : rad1.Checked = True : BtnRaZ_Click(sender, e) : radType3.Checked = True
@@ -234,7 +233,7 @@ Partial Public Class frmAriane
             ' CInt rounds halves to even, so a DimTracage of 50 with a Gap2 of 20 gives 2.5, which
             ' becomes 2.
             ZTC(0).Bas = CInt(DimTracage / Gap2) : ZTI(0).FichierLong = ArianeSauve.FileName
-            Dim FichierInfo As FileInfo = New FileInfo(ZTI(0).FichierLong) : ZTI(0).FichierCourt = FichierInfo.Name
+            ZTI(0).FichierCourt = New FileInfo(ZTI(0).FichierLong).Name
 
             ' TypNoeud is set to 3 before saving.
             ZTR(0).TypNoeud = 3 : SauvegardeARIV3()
@@ -440,7 +439,7 @@ Partial Public Class frmAriane
         If ChargementFichierARIV5(InfoFichier.Name) = True Then
             Try
                 frmArianeAffichage.Show()
-                GestionGrille(CInt(ZTR(0).TypGrille))
+                GestionGrille(ZTR(0).TypGrille)
                 trackCroise.Value = ZTR(0).Croise
 
             Catch ex As Exception
@@ -521,7 +520,7 @@ Partial Public Class frmAriane
         ' about 1.732.
         ZTR(0).Tangente = Math.Tan(ZTR(0).TypGrille * Math.PI / 180)
 
-        trackGrille.Value = CInt(ZTR(0).TypGrille)
+        trackGrille.Value = ZTR(0).TypGrille
 
         Select Case ZTR(0).TypGrille
 

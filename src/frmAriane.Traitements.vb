@@ -516,7 +516,7 @@ Partial Public Class frmAriane
             T.AppendLine("Passes=" & CInt(numLargeur.Value))
             T.AppendLine("EmpilementHaut=" & CInt(numEmpilementHaut.Value))
             T.AppendLine("X=" & CInt(numX.Value))
-            T.AppendLine("Grille=" & CInt(ZTR(0).TypGrille))
+            T.AppendLine("Grille=" & ZTR(0).TypGrille)
             T.AppendLine("Croise=" & trackCroise.Value)
             T.AppendLine("CodeColonne=" & ZTR(0).MatriceCodeColonne)
             T.AppendLine("CodeRang=" & ZTR(0).MatriceCodeRang)

@@ -28,7 +28,7 @@ Public Class frmArianeLicence
                     ' version uses CR LF.
                     mailto = mailto & "&body=" & MessageRessource.GetString("Message27") & "%0A" & MessageRessource.GetString("Message28") & My.Computer.Name & "%0A" & MessageRessource.GetString("Message29") & My.User.Name & "%0A" & MessageRessource.GetString("Message30") & txtNom.Text & "%0A" & MessageRessource.GetString("Message31") & txtPrenom.Text & "%0A" & MessageRessource.GetString("Message32") & txtMail.Text
                 Else
-                    mailto = MessageRessource.GetString("Message27") & Chr(13) & Chr(10) & MessageRessource.GetString("Message28") & My.Computer.Name & Chr(13) & Chr(10) & MessageRessource.GetString("Message29") & My.User.Name & Chr(13) & Chr(10) & MessageRessource.GetString("Message30") & txtNom.Text & Chr(13) & Chr(10) & MessageRessource.GetString("Message31") & txtPrenom.Text & Chr(13) & Chr(10) & MessageRessource.GetString("Message32") & txtMail.Text
+                    mailto = MessageRessource.GetString("Message27") & vbCrLf & MessageRessource.GetString("Message28") & My.Computer.Name & vbCrLf & MessageRessource.GetString("Message29") & My.User.Name & vbCrLf & MessageRessource.GetString("Message30") & txtNom.Text & vbCrLf & MessageRessource.GetString("Message31") & txtPrenom.Text & vbCrLf & MessageRessource.GetString("Message32") & txtMail.Text
                 End If
                 Configuration.LicenceNom = txtNom.Text.Trim
                 Configuration.LicencePrenom = txtPrenom.Text.Trim
