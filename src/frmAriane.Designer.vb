@@ -3,8 +3,8 @@ Partial Class frmAriane
 
 
     'REMARQUE : la procédure suivante est requise par le Concepteur Windows Form
-    'Elle peut  tre modifi e à  l'aide du Concepteur Windows Form.  
-    'Ne la modifiez pas à  l'aide de l' diteur de code.
+    'Elle peut être modifiée à l'aide du Concepteur Windows Form.
+    'Ne la modifiez pas à l'aide de l'éditeur de code.
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmAriane))

@@ -1,4 +1,4 @@
-''' <summary>Crossing patterns, crossing mode, step by step, enlargement, holes, list, calculator (issue 5).</summary>
+''' <summary>Crossing patterns, crossing mode, step by step, enlargement, holes, list, calculator.</summary>
 Public Class CroisementsTests
 
     ''' <summary>A mouse button pressed on pcbAriane at a lattice position, as the user clicks there.</summary>

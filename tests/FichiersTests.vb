@@ -1,6 +1,6 @@
 Imports System.Text.RegularExpressions
 
-''' <summary>Knot files, pictures, demo knots and documents (issue 7).</summary>
+''' <summary>Knot files, pictures, demo knots and documents.</summary>
 Public Class FichiersTests
 
     Private Shared ReadOnly Property Formes As Global.Ariane.My.MyProject.MyForms

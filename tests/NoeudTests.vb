@@ -1,4 +1,4 @@
-''' <summary>Knot computation and drawing (issue 3): through the program's own handlers.</summary>
+''' <summary>Knot computation and drawing: through the program's own handlers.</summary>
 Public Class NoeudTests
 
     ''' <summary>Sets the figures as a user types them, then the spinner's own click handler runs.</summary>

@@ -1,4 +1,4 @@
-''' <summary>The pin board (mode 2, issue 6): through the program's own handlers and mouse.</summary>
+''' <summary>The pin board (mode 2): through the program's own handlers and mouse.</summary>
 Public Class PinsTests
 
     ''' <summary>Runs Travail on the window, then puts back mode 0 and the knot type it found.</summary>

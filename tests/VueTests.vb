@@ -1,4 +1,4 @@
-''' <summary>View controls (issue 4): zoom, grid angle, sizes, scrolling, layout, display toggles.</summary>
+''' <summary>View controls: zoom, grid angle, sizes, scrolling, layout, display toggles.</summary>
 Public Class VueTests
 
     Private Shared Function Empreinte(F As Global.Ariane.frmAriane) As Long
