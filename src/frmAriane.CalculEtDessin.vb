@@ -9,11 +9,6 @@ Imports System.Drawing.Printing
 Partial Public Class frmAriane
     Inherits System.Windows.Forms.Form
 
-
-#Region " Code généré par le Concepteur Windows Form "
-
-#End Region
-
 #Region "Calcul du noeud"
     ' Le noeud est posé sur une grille en losanges enroulée sur le cylindre : Circonference colonnes,
     ' Hauteur rangs. En bas, Ganses empilements de Anse ganses emboîtées (sommets aux rangs 0, 2, ...) ;
