@@ -64,7 +64,7 @@ Partial Public Class frmAriane
         If 2L * Lignes * Hauteur > 40000 Then Return "Ce noeud est trop grand pour être dessiné (" & 2 * Lignes & " x " & Hauteur & ")."
         ' Les sommets du haut doivent tomber sur la grille : X a la parité de la hauteur.
         If (CInt(numX.Value) - Hauteur) Mod 2 <> 0 Then numX.Value = numX.Value + 1
-        EmpilementHautPrecedent = Haut : AnseHautPrecedente = AnseHaut
+        EmpilementHautPrecedent = Haut
         With ZTC(0)
             .Ganses = Ganses : .Anse = Anse : .Passes = Math.Abs(Passes) : .Miroir = If(Passes < 0, 1, 0)
             .EmpilementHaut = Haut : .AnseHaut = AnseHaut : .Decalage = CInt(numX.Value)

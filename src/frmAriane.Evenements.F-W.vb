@@ -17,7 +17,6 @@ Partial Public Class frmAriane
         End If
         Me.Text = Me.Text & " - V" & My.Application.Info.Version.ToString
         EmpilementHautPrecedent = numEmpilementHaut.Value
-        AnseHautPrecedente = ZTC(0).AnseHaut
         ' A stored value outside a control's Minimum or Maximum throws, and every assignment after
         ' it in this block is skipped.
         Try

@@ -175,7 +175,6 @@ Partial Public Class frmAriane
     ''' </summary>
     Private ReadOnly MessageRessource As ResourceManager
     Private EmpilementHautPrecedent As Integer
-    Private AnseHautPrecedente As Integer
     Private ReadOnly Serial As ArianeDivers
     Private LargeurEnCours As Integer
     ''' <summary>
